@@ -1,0 +1,4 @@
+' PLACEHOLDER: replaced by the real form.
+Public Class frmVersion
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,72 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Answers the program's modal message boxes and dialogs while a test runs: a timer on the test's
+''' own thread finds the newest open dialog, keeps its caption and text, and clicks the button
+''' whose text is next in the queue (or closes the dialog when the queue is empty).
+''' </summary>
+Public Class Dialogs
+    Implements IDisposable
+
+    Public ReadOnly Seen As New List(Of String)
+    Private ReadOnly answers As New Queue(Of Object)
+    Private ReadOnly timer As New Timer With {.Interval = 150}
+    Private ReadOnly baseForms As New HashSet(Of Form)
+
+    ''' <summary>Each answer is a button's text (without '&amp;') or an Action(Of Form) run on the dialog.</summary>
+    Public Sub New(ByVal ParamArray answerList() As Object)
+        For Each a In answerList
+            answers.Enqueue(a)
+        Next
+        For Each f As Form In Application.OpenForms
+            baseForms.Add(f)
+        Next
+        AddHandler timer.Tick, AddressOf Tick
+        timer.Start()
+    End Sub
+
+    Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs)
+        Dim top As Form = Nothing
+        For Each f As Form In Application.OpenForms
+            If f.Modal AndAlso f.Visible AndAlso Not baseForms.Contains(f) Then top = f
+        Next
+        If top Is Nothing Then Return
+        baseForms.Add(top)
+        Seen.Add(top.Text & ": " & AllText(top))
+        Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), Nothing)
+        If TypeOf answer Is Action(Of Form) Then
+            CType(answer, Action(Of Form))(top)
+            baseForms.Remove(top)
+            Return
+        End If
+        Dim button As Button = FindButton(top, CStr(answer))
+        If button IsNot Nothing Then
+            button.PerformClick()
+        Else
+            top.Close()
+        End If
+    End Sub
+
+    Private Shared Function AllText(ByVal c As Control) As String
+        Dim s As String = ""
+        For Each child As Control In c.Controls
+            If Not TypeOf child Is Button Then s &= child.Text & " " & AllText(child)
+        Next
+        Return s
+    End Function
+
+    Private Shared Function FindButton(ByVal c As Control, ByVal text As String) As Button
+        If text Is Nothing Then Return Nothing
+        For Each child As Control In c.Controls
+            If TypeOf child Is Button AndAlso child.Text.Replace("&", "") = text Then Return CType(child, Button)
+            Dim inner As Button = FindButton(child, text)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        timer.Stop()
+        timer.Dispose()
+    End Sub
+End Class
