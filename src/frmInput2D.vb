@@ -192,14 +192,6 @@ Public Class frmInput2D
                         Next
                     Next
 
-                    'convert to depths
-                    For j = 1 To ND
-                        Sec.Dep(1, j) = Sec.Thk(1, j)
-                        For i = 2 To NF
-                            Sec.Dep(i, j) = Sec.Dep(i - 1, j) + Sec.Thk(i, j)
-                        Next
-                    Next
-
                 End If
             End With
 

@@ -67,11 +67,10 @@ Public Class frmModel2D
         px = picGeoSec.Left + picGeoSec.Width + scaleTickLen / 2
         refG.DrawLine(pe, px, y, px, y + txtHt) 'draw the vertical line portion of the right scale
         'add ticks
-        scaleMax = (Int(Sec.Tdepth / 10) + 1) * 10
-        ' scaleMax rounds Tdepth up to the next multiple of 10, always strictly above it: 2345 and
-        ' 2340 both give 2350. Then tickInterval is 235, tickValue is always 10, and one tick per
-        ' 10 units is labelled from 0 at the top downward.
-        tickInterval = scaleMax / 10
+        ' The scale spans 0 to Tdepth, the range DrawGeoSection maps onto the picture, in ten
+        ' equal intervals: Tdepth 1000 is labelled 0, 100 and so on down to 1000.
+        scaleMax = Sec.Tdepth
+        tickInterval = 10
         tickValue = scaleMax / tickInterval
         tickSpacing = txtHt / tickInterval
 

@@ -1,4 +1,5 @@
-' PLACEHOLDER: replaced by the real form.
+''' <summary>
+''' The start-up screen that Class1.Main shows for about four seconds before frmMain.
+''' </summary>
 Public Class frmSplash
-    Inherits System.Windows.Forms.Form
 End Class

@@ -1,4 +1,14 @@
-' PLACEHOLDER: replaced by the real form.
 Public Class frmVersion
-    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' The version shown is the one the assembly carries, so it follows the build.
+    ''' </summary>
+    Private Sub frmVersion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        lblVersion.Text = "SynGen -- Reflection Seismogram Generator" & vbCrLf & vbCrLf & _
+            "Version " & My.Application.Info.Version.ToString
+    End Sub
+
+    Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
+        Me.Close()
+    End Sub
 End Class

@@ -49,6 +49,12 @@ Public Class Dialogs
 
     Private Shared Function AllText(ByVal c As Control) As String
         Dim s As String = ""
+        ' Mono's message box paints its text, which it keeps in a private field.
+        If c.GetType().Name = "MessageBoxForm" Then
+            For Each field In c.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                If field.FieldType Is GetType(String) Then s &= CStr(field.GetValue(c)) & " "
+            Next
+        End If
         For Each child As Control In c.Controls
             If Not TypeOf child Is Button Then s &= child.Text & " " & AllText(child)
         Next
