@@ -12,6 +12,7 @@ Public Class Dialogs
     Private ReadOnly answers As New Queue(Of Object)
     Private ReadOnly timer As New Timer With {.Interval = 150}
     Private ReadOnly baseForms As New HashSet(Of Form)
+    Private failure As Exception
 
     ''' <summary>Each answer is a button's text (without '&amp;') or an Action(Of Form) run on the dialog.</summary>
     Public Sub New(ByVal ParamArray answerList() As Object)
@@ -34,9 +35,21 @@ Public Class Dialogs
         baseForms.Add(top)
         Seen.Add(top.Text & ": " & AllText(top))
         Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), Nothing)
+        ' The answer runs after this tick returns, since a timer does not tick again while its
+        ' handler runs and the answer may open the next dialog.
+        top.BeginInvoke(New Action(Sub() Reply(top, answer)))
+    End Sub
+
+    Private Sub Reply(ByVal top As Form, ByVal answer As Object)
         If TypeOf answer Is Action(Of Form) Then
-            CType(answer, Action(Of Form))(top)
-            baseForms.Remove(top)
+            Try
+                CType(answer, Action(Of Form))(top)
+                baseForms.Remove(top)
+            Catch ex As Exception
+                ' A failed assertion closes the dialog and fails the test when it disposes this.
+                If failure Is Nothing Then failure = ex
+                top.Close()
+            End Try
             Return
         End If
         Dim button As Button = FindButton(top, CStr(answer))
@@ -74,5 +87,6 @@ Public Class Dialogs
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Stop()
         timer.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("A dialog's answer failed: " & failure.Message, failure)
     End Sub
 End Class
