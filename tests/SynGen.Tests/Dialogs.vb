@@ -2,8 +2,10 @@
 
 ''' <summary>
 ''' Answers the program's modal message boxes and dialogs while a test runs: a timer on the test's
-''' own thread finds the newest open dialog, keeps its caption and text, and clicks the button
-''' whose text is next in the queue (or closes the dialog when the queue is empty).
+''' own thread finds the newest open dialog, keeps its caption and text in Seen, and gives it the
+''' next answer: a String clicks the button with that text (without '&amp;'), an Action(Of Form)
+''' runs on the dialog, and with no answer left the dialog is closed. A dialog that stays open is
+''' offered the next answer again.
 ''' </summary>
 Public Class Dialogs
     Implements IDisposable
@@ -12,9 +14,9 @@ Public Class Dialogs
     Private ReadOnly answers As New Queue(Of Object)
     Private ReadOnly timer As New Timer With {.Interval = 150}
     Private ReadOnly baseForms As New HashSet(Of Form)
+    Private ReadOnly busy As New HashSet(Of Form)
     Private failure As Exception
 
-    ''' <summary>Each answer is a button's text (without '&amp;') or an Action(Of Form) run on the dialog.</summary>
     Public Sub New(ByVal ParamArray answerList() As Object)
         For Each a In answerList
             answers.Enqueue(a)
@@ -31,8 +33,8 @@ Public Class Dialogs
         For Each f As Form In Application.OpenForms
             If f.Modal AndAlso f.Visible AndAlso Not baseForms.Contains(f) Then top = f
         Next
-        If top Is Nothing Then Return
-        baseForms.Add(top)
+        If top Is Nothing OrElse busy.Contains(top) Then Return
+        busy.Add(top)
         Seen.Add(top.Text & ": " & AllText(top))
         Dim answer As Object = If(answers.Count > 0, answers.Dequeue(), Nothing)
         ' The answer runs after this tick returns, since a timer does not tick again while its
@@ -41,23 +43,20 @@ Public Class Dialogs
     End Sub
 
     Private Sub Reply(ByVal top As Form, ByVal answer As Object)
-        If TypeOf answer Is Action(Of Form) Then
-            Try
+        Try
+            If TypeOf answer Is Action(Of Form) Then
                 CType(answer, Action(Of Form))(top)
-                baseForms.Remove(top)
-            Catch ex As Exception
-                ' A failed assertion closes the dialog and fails the test when it disposes this.
-                If failure Is Nothing Then failure = ex
+            ElseIf FindButton(top, CStr(answer)) IsNot Nothing Then
+                FindButton(top, CStr(answer)).PerformClick()
+            Else
                 top.Close()
-            End Try
-            Return
-        End If
-        Dim button As Button = FindButton(top, CStr(answer))
-        If button IsNot Nothing Then
-            button.PerformClick()
-        Else
+            End If
+        Catch ex As Exception
+            ' A failed assertion closes the dialog and fails the test when this is disposed.
+            If failure Is Nothing Then failure = ex
             top.Close()
-        End If
+        End Try
+        busy.Remove(top)
     End Sub
 
     Private Shared Function AllText(ByVal c As Control) As String
