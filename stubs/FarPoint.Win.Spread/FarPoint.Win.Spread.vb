@@ -76,6 +76,8 @@ Namespace FarPoint.Win.Spread
             If hPolicy <> ScrollBarPolicy.Never Then bars = bars Or ScrollBars.Horizontal
             If vPolicy <> ScrollBarPolicy.Never Then bars = bars Or ScrollBars.Vertical
             sheet.Grid.ScrollBars = bars
+            ' Without a horizontal scroll bar the columns share the width, so none is out of sight.
+            sheet.Grid.AutoSizeColumnsMode = If(hPolicy = ScrollBarPolicy.Never, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
             tabLabel.Text = sheet.SheetName
             tabLabel.Visible = tabPolicy = TabStripPolicy.Always OrElse (tabPolicy = TabStripPolicy.AsNeeded AndAlso Sheets.Count > 1)
             tabLabel.Width = CInt(Width * TabStripRatio)
@@ -121,7 +123,7 @@ Namespace FarPoint.Win.Spread
 
         Friend ReadOnly Grid As New DataGridView With {.Dock = DockStyle.Fill, .AllowUserToAddRows = False,
             .AllowUserToDeleteRows = False, .AllowUserToResizeRows = False, .SelectionMode = DataGridViewSelectionMode.CellSelect,
-            .RowHeadersWidth = 50}
+            .RowHeadersWidth = 40}
         Private sheetModels As New DocumentModels
         Private ReadOnly columnList As New List(Of Column)
 
@@ -171,6 +173,7 @@ Namespace FarPoint.Win.Spread
                     columnList.Add(New Column)
                 Loop
                 If columnList.Count > value Then columnList.RemoveRange(value, columnList.Count - value)
+                Grid.Invalidate()
             End Set
         End Property
 
