@@ -467,49 +467,49 @@ Line10:
     Sub Compute1DLayers()
         Dim K As Integer
 
-			'*** All following calculations assume that top layer is an interface.
+        '*** All following calculations assume that top layer is an interface.
 
-			' -- Compute depths to interfaces
-			Layer(1).Dep = Layer(1).Thk		' -- Thk = Dep for upper layer
+        ' -- Compute depths to interfaces
+        Layer(1).Dep = Layer(1).Thk		' -- Thk = Dep for upper layer
 
-			' -- First interface
-			Layer(1).Z = Layer(1).Vel * Layer(1).Den
+        ' -- First interface
+        Layer(1).Z = Layer(1).Vel * Layer(1).Den
 
-			' -- All other interfaces
-			For K = 2 To Nlayers
-				Layer(K).Dep = Layer(K - 1).Dep + Layer(K).Thk
-				Layer(K).Z = Layer(K).Vel * Layer(K).Den
-			Next K
+        ' -- All other interfaces
+        For K = 2 To Nlayers
+            Layer(K).Dep = Layer(K - 1).Dep + Layer(K).Thk
+            Layer(K).Z = Layer(K).Vel * Layer(K).Den
+        Next K
 
-			' All four are Single; VB applies the As clause to every name in the list.
-			Dim Sum1, Sum2, TT, Temp As Single
-			Sum1 = 0.0
-			Sum2 = 0.0
-			TT = 0.0
+        ' All four are Single; VB applies the As clause to every name in the list.
+        Dim Sum1, Sum2, TT, Temp As Single
+        Sum1 = 0.0
+        Sum2 = 0.0
+        TT = 0.0
 
-			' The loop runs only over faces, so Layer(K + 1) reaches at most the half-space. No
-			' reflection or travel time is computed below the half-space.
-			For K = 1 To nFaces
-				' -- Compute reflection coefficient
-				Layer(K).R = (Layer(K + 1).Z - Layer(K).Z) / (Layer(K + 1).Z + Layer(K).Z)
-				' -- Compute interval traveltime & reflection coefficient
-				Layer(K).IntvTT = (Layer(K).Thk / Layer(K).Vel) * 1000
-				' -- Compute 1-way and 2-way reflection times
-				TT = TT + Layer(K).IntvTT
-				Layer(K).RT1way = TT
-				Layer(K).RT2way = 2 * Layer(K).RT1way
-				' -- Compute average velocity & root mean square velocity
-				Sum1 = Sum1 + Layer(K).Vel
-				' This is the plain mean of the interval velocities, not weighted by time. For
-				' example, 2000 and 3000 give 2500.
-				Layer(K).AveV = Sum1 / K					' -- Average velocity
-				' Vrms is the square root of sum(v² t) / sum(t) over the layers above. For
-				' example, v 2000 for 100 and v 3000 for 200 gives (4e8 + 1.8e9) / 300 ≈ 7.33e6,
-				' and Vrms ≈ 2708.
-				Sum2 = Sum2 + Layer(K).Vel * Layer(K).Vel * Layer(K).IntvTT
-				Temp = Sum2 / TT
-				Layer(K).Vrms = Math.Sqrt(Temp)				' -- Rms velocity
-			Next K
+        ' The loop runs only over faces, so Layer(K + 1) reaches at most the half-space. No
+        ' reflection or travel time is computed below the half-space.
+        For K = 1 To nFaces
+            ' -- Compute reflection coefficient
+            Layer(K).R = (Layer(K + 1).Z - Layer(K).Z) / (Layer(K + 1).Z + Layer(K).Z)
+            ' -- Compute interval traveltime & reflection coefficient
+            Layer(K).IntvTT = (Layer(K).Thk / Layer(K).Vel) * 1000
+            ' -- Compute 1-way and 2-way reflection times
+            TT = TT + Layer(K).IntvTT
+            Layer(K).RT1way = TT
+            Layer(K).RT2way = 2 * Layer(K).RT1way
+            ' -- Compute average velocity & root mean square velocity
+            Sum1 = Sum1 + Layer(K).Vel
+            ' This is the plain mean of the interval velocities, not weighted by time. For
+            ' example, 2000 and 3000 give 2500.
+            Layer(K).AveV = Sum1 / K					' -- Average velocity
+            ' Vrms is the square root of sum(v² t) / sum(t) over the layers above. For
+            ' example, v 2000 for 100 and v 3000 for 200 gives (4e8 + 1.8e9) / 300 ≈ 7.33e6,
+            ' and Vrms ≈ 2708.
+            Sum2 = Sum2 + Layer(K).Vel * Layer(K).Vel * Layer(K).IntvTT
+            Temp = Sum2 / TT
+            Layer(K).Vrms = Math.Sqrt(Temp)				' -- Rms velocity
+        Next K
     End Sub
     Sub AGC_Function(ByRef AmpAGC() As Single, ByRef Amp() As Single)
 
