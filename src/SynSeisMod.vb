@@ -559,7 +559,7 @@ Line200:
                     StrtP = StrtP + 1
                     '& Compute the value of each sample of all the AGC function windows, 
                     '& Find the Root Mean Square (RMS) value of each window
-                    vals(i) = Seisgram.Amp(StrtP)
+                    vals(i) = Amp(StrtP)
 
                     vals2 = vals(i) + vals2
                 Next i

@@ -1,0 +1,181 @@
+Imports System.Drawing.Printing
+Imports System.Reflection
+
+Public Class SectionTests
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+
+    ' Reflections at 100, 220 and 345 ms two-way; the Ricker peak comes 40 ms after each.
+    Private Const Model1D As String = """M""" & vbCrLf & "4" & vbCrLf & "100,2000,2.1,""Shale""" & vbCrLf &
+        "150,2500,2.3,""Sandstone""" & vbCrLf & "200,3200,2.5,""Limestone""" & vbCrLf & "4000,2.7,""Granite""" & vbCrLf
+    ' The first interface dips from 100 m (100 ms) at 0 to 200 m (200 ms) at 1000 m.
+    Private Const Model2D As String = """M""" & vbCrLf & "1000" & vbCrLf & "3" & vbCrLf & "0,500,1000" & vbCrLf & "2" & vbCrLf &
+        "100,150,200" & vbCrLf & "300,300,350" & vbCrLf & "2000,2.1,""Shale""" & vbCrLf & "2500,2.3,""Sandstone""" & vbCrLf &
+        "3200,2.5,""Limestone""" & vbCrLf
+
+    ''' <summary>Opens the model and leaves the state the Waveform Definition's Accept leaves: times in ms.</summary>
+    Private Shared Sub Prepare(ByVal kind As String, ByVal gain As Integer)
+        Dim path As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(path, If(kind = "1D", Model1D, Model2D))
+        ChkErr = 0
+        Using d As New Dialogs("OK")
+            GetType(frmMain).GetMethod("Read" & kind & "ModelFile", Flags).Invoke(New frmMain, New Object() {path})
+        End Using
+        ModelType = kind
+        Wavelet.NumPts = 41
+        Wavelet.SampIntv = 2
+        ComputeRickerWavelet(41)
+        Fourier_Coefficents()
+        FourierSynthesis()
+        Seisgram.StrtTime = 0
+        Seisgram.EndTime = 500
+        Seisgram.RecLen = 500
+        Seisgram.Gaintype = gain
+        AGC.StrtTime = 100 : AGC.LagTime = 50 : AGC.LeadTime = 50 : AGC.WinIntv = 50
+        Seisgram.Amp = Nothing
+        If kind = "1D" Then
+            Seisgram.NumPts = 251
+            ReDim Seisgram.Amp(Seisgram.NumPts + 1)
+            For i As Integer = 1 To nFaces
+                Dim n0 As Integer = CInt(Layer(i).RT2way / Wavelet.SampIntv) + 1
+                For j As Integer = 1 To Wavelet.NumPts
+                    Seisgram.Amp(n0 - 1 + j) += Layer(i).R * Wavelet.AmpFC(j)
+                Next
+            Next
+        End If
+    End Sub
+
+    Private Shared Function Draw(ByVal nTraces As Integer, ByVal variableArea As Boolean) As frmSection
+        Dim f As New frmSection
+        f.Show()
+        Application.DoEvents()
+        f.editnTraces.Text = nTraces.ToString()
+        f.chkWiggle.Checked = variableArea
+        f.cmdDrawTraces.PerformClick()
+        If f.picSynSection.Image IsNot Nothing Then f.picSynSection.Image.Save("/tmp/sec_" & ModelType & "_" & nTraces & "_" & Seisgram.Gaintype & ".png")
+        Return f
+    End Function
+
+    ''' <summary>Dark pixels in a rectangle of the image.</summary>
+    Private Shared Function Ink(ByVal img As Image, ByVal x0 As Integer, ByVal x1 As Integer, ByVal y0 As Integer, ByVal y1 As Integer) As Integer
+        Dim bmp As Bitmap = CType(img, Bitmap)
+        Dim n As Integer = 0
+        For y As Integer = y0 To y1
+            For x As Integer = x0 To x1
+                Dim c As Color = bmp.GetPixel(x, y)
+                If c.A > 128 AndAlso c.GetBrightness() < 0.3 Then n += 1
+            Next
+        Next
+        Return n
+    End Function
+
+    Private Shared Function Row(ByVal f As frmSection, ByVal ms As Single) As Integer
+        Return CInt(f.picSynSection.ClientSize.Height * ms / 500)
+    End Function
+
+    <Fact>
+    Public Sub OneDSectionDrawsTracesAtTheReflectionsBesideTheColumn()
+        Prepare("1D", 1)
+        Using d As New Dialogs()
+            Dim f As frmSection = Draw(5, True)
+            Dim w As Integer = f.picSynSection.ClientSize.Width - 1
+            Dim filled As Integer = Ink(f.picSynSection.Image, 0, w, Row(f, 138), Row(f, 142))
+            Assert.True(filled > 100, "variable area ink " & filled)
+            Assert.True(Ink(f.picSynSection.Image, 0, w, Row(f, 40), Row(f, 80)) < 5 * (Row(f, 80) - Row(f, 40) + 1) * 2)
+            Assert.True(Ink(f.picSynSection.Image, 0, w, Row(f, 383), Row(f, 387)) > 100)
+            Dim col As Bitmap = CType(f.picGeoSec.Image, Bitmap)
+            Assert.Equal(Color.LightGreen.ToArgb(), col.GetPixel(5, Row(f, 50)).ToArgb())
+            Assert.Equal(Color.LightCyan.ToArgb(), col.GetPixel(5, Row(f, 160)).ToArgb())
+            Assert.Equal(Color.Brown.ToArgb(), col.GetPixel(5, Row(f, 450)).ToArgb())
+            Assert.True(f.cmdPrint.Enabled)
+
+            f.chkWiggle.Checked = False
+            f.cmdDrawTraces.PerformClick()
+            Assert.True(Ink(f.picSynSection.Image, 0, w, Row(f, 138), Row(f, 142)) < filled / 2)
+            f.Close()
+            Assert.Empty(d.Seen)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OneDEndTimeBeyondTheDefinedOneIsRefused()
+        Prepare("1D", 1)
+        Using d As New Dialogs("OK")
+            Dim f As New frmSection
+            f.Show()
+            Application.DoEvents()
+            f.editnTraces.Text = "5"
+            f.editEndTime.Text = "600"
+            f.cmdDrawTraces.PerformClick()
+            ' Mono draws the message box text itself, so only its caption is seen; nothing is drawn.
+            Assert.Equal("Error: ", d.Seen.Single())
+            Assert.Null(f.picSynSection.Image)
+            Assert.False(f.cmdPrint.Enabled)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TwoDSectionFollowsTheDippingInterfaceAndOverlaysIt()
+        Prepare("2D", 1)
+        Using d As New Dialogs()
+            Dim f As frmSection = Draw(24, True)
+            Dim slot As Integer = CInt(f.picSynSection.ClientSize.Width / 24)
+            Dim last As Integer = 23 * slot
+            ' Trace 1 sits at 20.8 m (reflection 102 ms), trace 24 at 979 m (198 ms); peaks 40 ms later.
+            Assert.True(Ink(f.picSynSection.Image, 0, slot - 1, Row(f, 140), Row(f, 144)) > 15)
+            Assert.True(Ink(f.picSynSection.Image, 0, slot - 1, Row(f, 236), Row(f, 240)) < 12)
+            Assert.True(Ink(f.picSynSection.Image, last, last + slot - 1, Row(f, 236), Row(f, 240)) > 15)
+            Assert.True(Ink(f.picSynSection.Image, last, last + slot - 1, Row(f, 140), Row(f, 144)) < 12)
+
+            f.cmdDrawGeoSec.PerformClick()
+            Dim brown As Integer = Color.Brown.ToArgb()
+            Dim bmp As Bitmap = CType(f.picSynSection.Image, Bitmap)
+            Dim x As Integer = f.picSynSection.ClientSize.Width \ 2
+            Assert.Contains(Enumerable.Range(Row(f, 146), 8), Function(y) bmp.GetPixel(x, y).ToArgb() = brown)
+            f.Close()
+            Assert.Empty(d.Seen)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TwoDAutomaticGainControlGainsEachTrace()
+        Prepare("2D", 4)
+        Using d As New Dialogs()
+            Dim f As frmSection = Draw(5, True)
+            Assert.Empty(d.Seen)
+            Assert.Equal(0, ChkErr)
+            Dim w As Integer = f.picSynSection.ClientSize.Width - 1
+            Assert.True(Ink(f.picSynSection.Image, 0, w, Row(f, 140), Row(f, 300)) > 200)
+            Assert.NotEqual(0.0!, AGC.Func(200))
+            f.Close()
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("1D", False)>
+    <InlineData("2D", True)>
+    Public Sub PrintPagePutsTheSectionOnThePage(ByVal kind As String, ByVal landscape As Boolean)
+        Prepare(kind, 1)
+        Using d As New Dialogs()
+            Dim f As frmSection = Draw(5, True)
+            f.PrintDoc.DefaultPageSettings.PaperSize = New PaperSize("Letter", 850, 1100)
+            f.PrintDoc.DefaultPageSettings.Margins = New Margins(100, 100, 100, 100)
+            f.PrintDoc.DefaultPageSettings.Landscape = landscape
+            Dim page As New Bitmap(If(landscape, 1100, 850), If(landscape, 850, 1100))
+            page.SetResolution(100, 100)
+            Using g As Graphics = Graphics.FromImage(page)
+                g.Clear(Color.White)
+                Dim e As New PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, page.Width, page.Height), f.PrintDoc.DefaultPageSettings)
+                GetType(frmSection).GetMethod("PrintDoc_PrintPage", Flags).Invoke(f, New Object() {f.PrintDoc, e})
+            End Using
+            ' The box's top is 2 in down and its time axis runs 4 in (portrait) or 5 in (landscape).
+            Dim top As Integer = 200, height As Integer = If(landscape, 500, 400)
+            Dim quiet As Integer = Ink(page, 260, page.Width - 260, top + CInt(height * 10 / 500), top + CInt(height * 80 / 500))
+            Assert.True(Ink(page, 260, page.Width - 260, top + CInt(height * 130 / 500), top + CInt(height * 200 / 500)) > 3 * quiet)
+            If kind = "1D" Then Assert.Equal(Color.LightGreen.ToArgb(), page.GetPixel(190, top + 20).ToArgb())
+            Assert.Equal(0, ChkErr)
+            f.Close()
+            Assert.Empty(d.Seen)
+        End Using
+    End Sub
+End Class
