@@ -749,7 +749,7 @@ Line700:
         Dim l, Lent, StrtPt, NumPts As Integer
         Dim StrtTime, SampIntv, HlfGainTime, PGCStrtTime As Single
         Dim expo As Single
-        Dim Alpha As Integer
+        Dim Alpha As Single
         Dim Resp() As Single
         Dim errdata As System.Exception
 

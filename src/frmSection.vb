@@ -848,7 +848,7 @@ Public Class frmSection
             Case 1   ' Fixed or constant gain
                 DrawSyntheticSeismogram(picSynSection)
 
-            Case 2   ' Peak gain correction
+            Case 2, 3   ' Peak or segmented gain correction
                 For i = 1 To NumTraces
 
                     ' Fresh zeroed arrays for each trace, sized like a column of SynTraces.
@@ -858,7 +858,7 @@ Public Class frmSection
                         SynTrace(k) = SynTraces(k, i)
                     Next
 
-                    PGC_Function(SynTraceOut, SynTrace)
+                    If Seisgram.Gaintype = 2 Then PGC_Function(SynTraceOut, SynTrace) Else SGC_Function(SynTraceOut, SynTrace)
 
                     ' A nonzero ChkErr after the gain call ends the plot here without drawing, and
                     ' it is reset to 0 for the next attempt.
@@ -875,8 +875,6 @@ Public Class frmSection
                 Next
                 DrawSyntheticSeismogram(picSynSection)
 
-            Case 3
-                DrawSyntheticSeismogram(picSynSection)
             Case 4   ' Automatic gain control
                 For i = 1 To NumTraces
 

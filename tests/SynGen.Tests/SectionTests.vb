@@ -51,7 +51,6 @@ Public Class SectionTests
         f.editnTraces.Text = nTraces.ToString()
         f.chkWiggle.Checked = variableArea
         f.cmdDrawTraces.PerformClick()
-        If f.picSynSection.Image IsNot Nothing Then f.picSynSection.Image.Save("/tmp/sec_" & ModelType & "_" & nTraces & "_" & Seisgram.Gaintype & ".png")
         Return f
     End Function
 
@@ -147,6 +146,36 @@ Public Class SectionTests
             Dim w As Integer = f.picSynSection.ClientSize.Width - 1
             Assert.True(Ink(f.picSynSection.Image, 0, w, Row(f, 140), Row(f, 300)) > 200)
             Assert.NotEqual(0.0!, AGC.Func(200))
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TwoDPeakGainIsHalfAtTheHalfGainTime()
+        Prepare("2D", 2)
+        PGC.StrtTime = 50 : PGC.HalfGainTime = 150
+        Using d As New Dialogs()
+            Dim f As frmSection = Draw(5, True)
+            ' 100 ms after the PGC start is the 51st value of the gain curve.
+            Assert.Equal(0.5!, PGC.Func(51), 3)
+            Assert.Empty(d.Seen)
+            f.Close()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TwoDSegmentedGainSilencesAZeroGainSegment()
+        Prepare("2D", 3)
+        SGC.nSeg = 1
+        ReDim SGC.StrtTime(2), SGC.EndTime(2), SGC.StrtGain(2), SGC.EndGain(2)
+        SGC.StrtTime(1) = 0 : SGC.EndTime(1) = 190
+        Using d As New Dialogs()
+            Dim f As frmSection = Draw(5, True)
+            Dim slot As Integer = CInt(f.picSynSection.ClientSize.Width / 5)
+            ' Trace 1 (100 m) reflects at 110 ms, inside the segment, and at 262 ms, after it.
+            Assert.True(Ink(f.picSynSection.Image, 0, slot - 1, Row(f, 140), Row(f, 160)) < 25)
+            Assert.True(Ink(f.picSynSection.Image, 0, slot - 1, Row(f, 292), Row(f, 312)) > 50)
+            Assert.Empty(d.Seen)
             f.Close()
         End Using
     End Sub
