@@ -105,8 +105,7 @@ Public Class SectionTests
             f.editnTraces.Text = "5"
             f.editEndTime.Text = "600"
             f.cmdDrawTraces.PerformClick()
-            ' Mono draws the message box text itself, so only its caption is seen; nothing is drawn.
-            Assert.Equal("Error: ", d.Seen.Single())
+            Assert.Contains("Ending time is greater than previously defined!", d.Seen.Single())
             Assert.Null(f.picSynSection.Image)
             Assert.False(f.cmdPrint.Enabled)
             f.Close()
@@ -180,6 +179,7 @@ Public Class SectionTests
         End Using
     End Sub
 
+    ' Mono's page settings need an installed printer (here the CUPS PDF queue), even for a bitmap page.
     <Theory>
     <InlineData("1D", False)>
     <InlineData("2D", True)>
