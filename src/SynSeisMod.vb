@@ -610,7 +610,7 @@ Line200:
                     StrtP = StrtP + 1
                     '& Compute the value of each sample of all the AGC function windows, 
                     '& Find the Root Mean Square (RMS) value of each window
-                    vals(i) = Seisgram.Amp(StrtP)
+                    vals(i) = Amp(StrtP)
 
                     vals2 = vals(i) + vals2
                 Next i
@@ -800,7 +800,7 @@ Line700:
         Dim l, Lent, StrtPt, NumPts As Integer
         Dim StrtTime, SampIntv, HlfGainTime, PGCStrtTime As Single
         Dim expo As Single
-        Dim Alpha As Integer
+        Dim Alpha As Single
         Dim Resp() As Single
         Dim errdata As System.Exception
 
