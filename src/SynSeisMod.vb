@@ -505,11 +505,11 @@ Line10:
             NumPtsArr = ((EndT - StrtT) / SampIntv) + 1
             StrtPt = ((AGC_StrtPt - StrtT) / SampIntv) + 1
 
-            'Note: AGC_LeadPt & AGC_EndPt represent the times in seconds
+            'Note: AGC_LeadPt & AGC_EndPt represent the times in ms, like SampIntv
             AGC_Win_Length = AGC_EndPt + AGC_LeadPt
             AGC.WinLen = AGC_Win_Length
 
-            ' With lag 0.1 s, lead 0.1 s and a sample interval of 0.002 s, the window is 0.2 s
+            ' With lag 100 ms, lead 100 ms and a sample interval of 2 ms, the window is 200 ms
             ' long and holds 101 points.
             ValsRMS = (AGC_Win_Length / SampIntv) + 1 'Number of points in an AGC window
             AGC.ValperWin = ValsRMS
@@ -749,7 +749,7 @@ Line700:
         Dim l, Lent, StrtPt, NumPts As Integer
         Dim StrtTime, SampIntv, HlfGainTime, PGCStrtTime As Single
         Dim expo As Single
-        Dim Alpha As Integer
+        Dim Alpha As Single
         Dim Resp() As Single
         Dim errdata As System.Exception
 
@@ -766,7 +766,7 @@ Line700:
             HlfGainTime = PGC.HalfGainTime
             ReDim Resp(NumPts + 1)
 
-            ' With start 0 s, PGC start 0.1 s and interval 0.002 s, StrtPt is 51.
+            ' With start 0 ms, PGC start 100 ms and interval 2 ms, StrtPt is 51.
             StrtPt = (PGCStrtTime - StrtTime) / SampIntv + 1
             If StrtTime > PGCStrtTime Then
                 MsgBox("Seismogram start time is greater than PGC start time!", MsgBoxStyle.Critical, "Error")
