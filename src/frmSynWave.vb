@@ -59,7 +59,7 @@ Public Class frmSynWave
 
     Private Sub cmdAccept_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAccept.Click
 
-        Dim nType, NumPts, i, j, k, N0 As Integer
+        Dim nType, GainType, NumPts, i, j, k, N0 As Integer
         Dim N1 As Short
         Dim SampIntv, StrtTime, EndTime, Dec, RC As Single
         Dim Msg As String = ""
@@ -78,6 +78,22 @@ Public Class frmSynWave
         If Msg <> "" Then
             MsgBox(Msg, MsgBoxStyle.Exclamation, "Input Error")
             Exit Sub
+        End If
+
+        ' -- Gain parameters, taken first so that Cancel in a gain dialog changes nothing else.
+        GainType = If(optFixed.Checked, 1, If(optPGC.Checked, 2, If(optSGC.Checked, 3, 4)))
+        Dim GainInput As Form = Nothing
+        Select Case GainType
+            Case 2 : GainInput = New frmPGCInput
+            Case 3 : GainInput = New frmSGCInput
+            Case 4 : GainInput = New frmAGCInput
+        End Select
+        If GainInput IsNot Nothing Then
+            GainInput.ShowDialog()
+            If ChkErr <> 0 Then
+                Me.Close()
+                Exit Sub
+            End If
         End If
 
         ' -- Wavelet
@@ -108,23 +124,9 @@ Public Class frmSynWave
         Seisgram.StrtTime = StrtTime
         Seisgram.EndTime = EndTime
         Seisgram.RecLen = EndTime - StrtTime
-        Seisgram.Gaintype = If(optFixed.Checked, 1, If(optPGC.Checked, 2, If(optSGC.Checked, 3, 4)))
+        Seisgram.Gaintype = GainType
         SignalAttenuate = chkAttenuate.Checked
         If SignalAttenuate Then AttenuateModel()
-
-        Dim GainInput As Form = Nothing
-        Select Case Seisgram.Gaintype
-            Case 2 : GainInput = New frmPGCInput
-            Case 3 : GainInput = New frmSGCInput
-            Case 4 : GainInput = New frmAGCInput
-        End Select
-        If GainInput IsNot Nothing Then
-            GainInput.ShowDialog()
-            If ChkErr <> 0 Then
-                Me.Close()
-                Exit Sub
-            End If
-        End If
 
         ' -- 1-D seismogram: each interface adds its wavelet from the sample of its two-way time.
         If ModelType = "1D" Then

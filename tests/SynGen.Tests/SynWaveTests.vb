@@ -135,6 +135,19 @@ Public Class SynWaveTests
     End Sub
 
     <Fact>
+    Public Sub CancelInTheGainDialogClosesWithChkErrAndKeepsTheSetup()
+        Set1DModel()
+        Seisgram.Gaintype = 1
+        Using d As New Dialogs(Fill("PGC"), "Accept", "Cancel")
+            Call New frmSynWave().ShowDialog()
+            Assert.Equal(3, d.Seen.Count)
+        End Using
+        Assert.Equal(1, ChkErr)
+        Assert.Equal(1, Seisgram.Gaintype)
+        ChkErr = 0
+    End Sub
+
+    <Fact>
     Public Sub EndTimeNotAboveStartIsRefusedAndCancelLeavesChkErr()
         Set1DModel()
         Dim stayedOpen As Boolean
