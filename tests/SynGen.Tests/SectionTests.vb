@@ -12,7 +12,7 @@ Public Class SectionTests
         "100,150,200" & vbCrLf & "300,300,350" & vbCrLf & "2000,2.1,""Shale""" & vbCrLf & "2500,2.3,""Sandstone""" & vbCrLf &
         "3200,2.5,""Limestone""" & vbCrLf
 
-    ''' <summary>Opens the model and leaves the state the Waveform Definition's Accept leaves: times in ms.</summary>
+    ''' <summary>Opens the model and defines the waveform through frmSynWave: a 41-point Ricker at 2 ms, 0 to 500 ms.</summary>
     Private Shared Sub Prepare(ByVal kind As String, ByVal gain As Integer)
         Dim path As String = IO.Path.GetTempFileName()
         IO.File.WriteAllText(path, If(kind = "1D", Model1D, Model2D))
@@ -21,27 +21,12 @@ Public Class SectionTests
             GetType(frmMain).GetMethod("Read" & kind & "ModelFile", Flags).Invoke(New frmMain, New Object() {path})
         End Using
         ModelType = kind
-        Wavelet.NumPts = 41
-        Wavelet.SampIntv = 2
-        ComputeRickerWavelet(41)
-        Fourier_Coefficents()
-        FourierSynthesis()
-        Seisgram.StrtTime = 0
-        Seisgram.EndTime = 500
-        Seisgram.RecLen = 500
+        Using d As New Dialogs(SynWaveTests.Fill("Fixed", endTime:="500"), "Accept")
+            Call New frmSynWave().ShowDialog()
+        End Using
+        ' A 2-D section applies its gain per trace from these parameters.
         Seisgram.Gaintype = gain
         AGC.StrtTime = 100 : AGC.LagTime = 50 : AGC.LeadTime = 50 : AGC.WinIntv = 50
-        Seisgram.Amp = Nothing
-        If kind = "1D" Then
-            Seisgram.NumPts = 251
-            ReDim Seisgram.Amp(Seisgram.NumPts + 1)
-            For i As Integer = 1 To nFaces
-                Dim n0 As Integer = CInt(Layer(i).RT2way / Wavelet.SampIntv) + 1
-                For j As Integer = 1 To Wavelet.NumPts
-                    Seisgram.Amp(n0 - 1 + j) += Layer(i).R * Wavelet.AmpFC(j)
-                Next
-            Next
-        End If
     End Sub
 
     Private Shared Function Draw(ByVal nTraces As Integer, ByVal variableArea As Boolean) As frmSection

@@ -18,7 +18,7 @@ Public Class SynWaveTests
     End Sub
 
     ''' <summary>Fills frmSynWave with a 41-point Ricker at 2 ms, 0 to 300 ms, and the given gain button.</summary>
-    Private Shared Function Fill(ByVal gain As String, Optional ByVal attenuate As Boolean = False, Optional ByVal endTime As String = "300") As Action(Of Form)
+    Friend Shared Function Fill(ByVal gain As String, Optional ByVal attenuate As Boolean = False, Optional ByVal endTime As String = "300") As Action(Of Form)
         Return Sub(f As Form)
                    Dim w = CType(f, frmSynWave)
                    w.optRicker.Checked = True
