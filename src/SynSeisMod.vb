@@ -440,6 +440,24 @@ Line10:
         Wavelet.nFC = 20
 
     End Sub
+    ''' <summary>
+    ''' Fills Wavelet.Amp (NumPts points) and Wavelet.nFC with the routine of the wavelet's type. A
+    ''' user wavelet's amplitudes are read from its file beforehand. frmWavelet and frmSynWave call it.
+    ''' </summary>
+    Sub ComputeWavelet()
+
+        Select Case Wavelet.nType
+            Case 1
+                ComputeCosModSin(Wavelet.NumPts)
+            Case 2
+                ComputeDampedCosModSin(Wavelet.NumPts, Wavelet.Decrement)
+            Case 3
+                ComputeRickerWavelet(Wavelet.NumPts)
+            Case 4
+                Wavelet.nFC = (Wavelet.NumPts - 1) / 2
+        End Select
+
+    End Sub
     Function MaxValue(ByRef ZZ() As Single, ByRef n As Short) As Single
         Dim j As Short
         Dim Max As Single

@@ -60,7 +60,6 @@ Public Class frmSynWave
     Private Sub cmdAccept_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAccept.Click
 
         Dim nType, GainType, NumPts, i, j, k, N0 As Integer
-        Dim N1 As Short
         Dim SampIntv, StrtTime, EndTime, Dec, RC As Single
         Dim Msg As String = ""
 
@@ -100,22 +99,17 @@ Public Class frmSynWave
         Wavelet.nType = nType
         Wavelet.SampIntv = SampIntv
         Wavelet.Decrement = Dec
-        N1 = NumPts
-        Select Case nType
-            Case 1 : ComputeCosModSin(N1)
-            Case 2 : ComputeDampedCosModSin(NumPts, Dec)
-            Case 3 : ComputeRickerWavelet(N1)
-            Case 4
-                ReadUserWaveletFile(editFile.Text)
-                If ChkErr <> 0 Then Exit Sub
-                If Wavelet.NumPts < 3 Then
-                    MsgBox("The wavelet file must hold at least 3 points.", MsgBoxStyle.Exclamation, "Input Error")
-                    Exit Sub
-                End If
-                NumPts = Wavelet.NumPts
-                Wavelet.nFC = (NumPts - 1) \ 2
-        End Select
+        If nType = 4 Then
+            ReadUserWaveletFile(editFile.Text)
+            If ChkErr <> 0 Then Exit Sub
+            If Wavelet.NumPts < 3 Then
+                MsgBox("The wavelet file must hold at least 3 points.", MsgBoxStyle.Exclamation, "Input Error")
+                Exit Sub
+            End If
+            NumPts = Wavelet.NumPts
+        End If
         Wavelet.NumPts = NumPts
+        ComputeWavelet()
         Wavelet.Length = (NumPts - 1) * SampIntv
         Fourier_Coefficents()
         FourierSynthesis()

@@ -61,25 +61,6 @@ Public Class frmWavelet
 
     End Sub
 
-    ''' <summary>
-    ''' Fills Wavelet.Amp (NumPts points) and Wavelet.nFC with the routine of the wavelet's type. A
-    ''' user wavelet's amplitudes are read from its file beforehand.
-    ''' </summary>
-    Private Sub ComputeWavelet()
-
-        Select Case Wavelet.nType
-            Case 1
-                ComputeCosModSin(Wavelet.NumPts)
-            Case 2
-                ComputeDampedCosModSin(Wavelet.NumPts, Wavelet.Decrement)
-            Case 3
-                ComputeRickerWavelet(Wavelet.NumPts)
-            Case 4
-                Wavelet.nFC = (Wavelet.NumPts - 1) / 2
-        End Select
-
-    End Sub
-
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
 
         Me.Close()
