@@ -1,12 +1,8 @@
 Public Class Plot2Tests
     Private Shared Sub OpenModel()
-        Dim path As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(path, """M""" & vbCrLf & "4" & vbCrLf & "100,2000,2.1,""Shale""" & vbCrLf &
-                             "150,2500,2.3,""Sandstone""" & vbCrLf & "200,3200,2.5,""Limestone""" & vbCrLf & "4000,2.7,""Granite""" & vbCrLf)
         Using d As New Dialogs("OK")
-            GetType(frmMain).GetMethod("Read1DModelFile", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(New frmMain, New Object() {path})
+            ModelFileTests.Invoke(New frmMain, "Read1DModelFile", ModelFileTests.WriteTemp(ModelFileTests.Model1D, ".1dm"))
         End Using
-        IO.File.Delete(path)
     End Sub
 
     <Fact>

@@ -4,21 +4,17 @@ Imports System.Reflection
 Public Class SectionTests
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
-    ' Reflections at 100, 220 and 345 ms two-way; the Ricker peak comes 40 ms after each.
-    Private Const Model1D As String = """M""" & vbCrLf & "4" & vbCrLf & "100,2000,2.1,""Shale""" & vbCrLf &
-        "150,2500,2.3,""Sandstone""" & vbCrLf & "200,3200,2.5,""Limestone""" & vbCrLf & "4000,2.7,""Granite""" & vbCrLf
-    ' The first interface dips from 100 m (100 ms) at 0 to 200 m (200 ms) at 1000 m.
+    ' ModelFileTests.Model1D reflects at 100, 220 and 345 ms two-way; the Ricker peak comes 40 ms
+    ' after each. The first interface here dips from 100 m (100 ms) at 0 to 200 m (200 ms) at 1000 m.
     Private Const Model2D As String = """M""" & vbCrLf & "1000" & vbCrLf & "3" & vbCrLf & "0,500,1000" & vbCrLf & "2" & vbCrLf &
         "100,150,200" & vbCrLf & "300,300,350" & vbCrLf & "2000,2.1,""Shale""" & vbCrLf & "2500,2.3,""Sandstone""" & vbCrLf &
         "3200,2.5,""Limestone""" & vbCrLf
 
     ''' <summary>Opens the model and defines the waveform through frmSynWave: a 41-point Ricker at 2 ms, 0 to 500 ms.</summary>
     Private Shared Sub Prepare(ByVal kind As String, ByVal gain As Integer)
-        Dim path As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(path, If(kind = "1D", Model1D, Model2D))
         ChkErr = 0
         Using d As New Dialogs("OK")
-            GetType(frmMain).GetMethod("Read" & kind & "ModelFile", Flags).Invoke(New frmMain, New Object() {path})
+            ModelFileTests.Invoke(New frmMain, "Read" & kind & "ModelFile", ModelFileTests.WriteTemp(If(kind = "1D", ModelFileTests.Model1D, Model2D), ".model"))
         End Using
         ModelType = kind
         Using d As New Dialogs(SynWaveTests.Fill("Fixed", endTime:="500"), "Accept")
