@@ -171,15 +171,6 @@ Public Class frmPlot2
         g.Dispose()
     End Sub
 
-    ''' <summary>
-    ''' Puts a new bitmap into the box's Image, so every paint replaces the earlier plot.
-    ''' </summary>
-    Private Function GetGraphicsObject(ByVal PltWindow As PictureBox) As Graphics
-        Dim b As New Bitmap(PltWindow.Width, PltWindow.Height)
-        PltWindow.Image = b
-        Return Graphics.FromImage(b)
-    End Function
-
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
     End Sub
