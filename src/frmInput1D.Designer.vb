@@ -83,6 +83,7 @@ Partial Class frmInput1D
         Me.optEng.Size = New System.Drawing.Size(162, 18)
         Me.optEng.TabIndex = 1
         Me.optEng.TabStop = True
+        Me.optEng.Checked = True
         Me.optEng.Text = "&Engineering [feet, seconds]"
         '
         'lblLay

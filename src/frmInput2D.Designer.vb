@@ -113,6 +113,7 @@ Partial Class frmInput2D
         Me.optDep.Size = New System.Drawing.Size(91, 17)
         Me.optDep.TabIndex = 4
         Me.optDep.TabStop = True
+        Me.optDep.Checked = True
         Me.optDep.Text = "&Depth"
         '
         'Frame1
@@ -147,6 +148,7 @@ Partial Class frmInput2D
         Me.optEng.Size = New System.Drawing.Size(162, 18)
         Me.optEng.TabIndex = 1
         Me.optEng.TabStop = True
+        Me.optEng.Checked = True
         Me.optEng.Text = "&Engineering [feet, seconds]"
         '
         'cmdCancel

@@ -183,8 +183,8 @@ Public Class frmInput2D
                     Next
 
                 ElseIf optThk.Checked Then
-                    For j = 1 To sprdDepths.Sheets(0).ColumnCount - 1
-                        For i = 1 To sprdDepths.Sheets(0).RowCount - 1
+                    For j = 0 To sprdDepths.Sheets(0).ColumnCount - 1
+                        For i = 0 To sprdDepths.Sheets(0).RowCount - 1
                             If Val(.Cells(i, j).Text) <= 0 Then
                                 MessageBox.Show("Thickness value for layer " & (i + 1).ToString & " is invalid.", "Input Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 Exit Sub

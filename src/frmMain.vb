@@ -73,6 +73,7 @@ Public Class frmMain
 			StatusBar.Text = "Enter new one-dimensional model data"
 
 			' -- Editing turned off, enter new model data
+			Dim OldPrevData As Boolean = PrevData
 			PrevData = False
 
 			' -- Open 1D model data form
@@ -83,6 +84,7 @@ Public Class frmMain
 			' -- Check Model Data
 			If ChkErr <> 0 Then
 				ChkErr = 0
+				PrevData = OldPrevData
 				Exit Sub
 			End If
 
@@ -92,7 +94,7 @@ Public Class frmMain
 			mnuGeoSection.Enabled = False
 			mnuSaveFile.Enabled = True
 			mnuSaveAsFile.Enabled = True
-			mnuPlotChar.Enabled = False
+			mnuPlotChar.Enabled = True
 			mnuModelAnalysis.Enabled = True
 			mnuViewEdit.Enabled = True
 			mnu1DModelView.Enabled = True
@@ -111,6 +113,7 @@ Public Class frmMain
 			StatusBar.Text = "Enter new two-dimensional model data"
 
 			' -- Editing turned off, enter new model data
+			Dim OldPrevData As Boolean = PrevData
 			PrevData = False
 
 			' -- Open 2D model data form
@@ -120,6 +123,7 @@ Public Class frmMain
 			' -- Check Model Data
 			If ChkErr <> 0 Then
 				ChkErr = 0
+				PrevData = OldPrevData
 				Exit Sub
 			End If
 
@@ -288,6 +292,7 @@ Public Class frmMain
 				StatusBar.Text = "Save current two-dimensional model data set to an existing file"
 				Save2DModel(ProjFileName)
 			End If
+			ChkErr = 0
 			StatusBar.Text = "Select a menu item"
 
 		ElseIf sender Is mnuSaveAsFile Then
@@ -375,16 +380,8 @@ Public Class frmMain
 			' *********************************************
 			StatusBar.Text = "Exit the program and return to Windows"
 
-			Dim Response As MsgBoxResult
-			Response = MsgBox("Do you want to quit the program?", _
-				MsgBoxStyle.YesNo + MsgBoxStyle.Question, "End Program")
-
-			If Response = MsgBoxResult.Yes Then		' -- Check response
-				Me.Close()
-				End
-			ElseIf Response = MsgBoxResult.No Then
-				Exit Sub
-			End If
+			' frmMain_Closing asks whether to quit, and Sub Main ends when this form closes.
+			Me.Close()
 
 			'    ********** Plot Characteristics ************
 

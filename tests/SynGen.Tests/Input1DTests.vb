@@ -3,6 +3,8 @@ Public Class Input1DTests
     ''' <summary>Sets the layer count, metric units and the cells of frmInput1D's sheet.</summary>
     Private Shared Sub Fill(ByVal f As Form, ByVal rows As String()())
         Dim frm As frmInput1D = CType(f, frmInput1D)
+        ' A new model starts in engineering units, as frmInput2D does.
+        Assert.True(frm.optEng.Checked)
         frm.optMet.Checked = True
         frm.editLayers.Text = rows.Length.ToString
         For r As Integer = 0 To rows.Length - 1
@@ -13,21 +15,22 @@ Public Class Input1DTests
     End Sub
 
     <Fact>
-    Public Sub NewModelIsAcceptedWithDerivedValues()
+    Public Sub NewModelIsAcceptedWithDerivedValuesAndCanBePlotted()
         PrevData = False
         ChkErr = 0
+        Dim main As New frmMain
         Dim rows As String()() = {
             New String() {"100", "2000", "2.0", "Shale"},
             New String() {"200", "2500", "2.2", "Sandstone"},
             New String() {"300", "3000", "2.5", "Limestone"},
             New String() {"", "4000", "2.5", "Granite"}}
         Using d As New Dialogs(CType(Sub(f As Form) Fill(f, rows), Action(Of Form)), "Accept")
-            Dim frm As New frmInput1D
-            frm.ShowDialog()
+            main.mnu1DModelNew.PerformClick()
             Assert.Equal(2, d.Seen.Count)
         End Using
 
         Assert.Equal(0, CInt(ChkErr))
+        Assert.True(main.mnuPlotChar.Enabled)
         Assert.Equal("M", Units)
         Assert.Equal(4, nLayers)
         Assert.Equal(3, nFaces)
@@ -51,7 +54,8 @@ Public Class Input1DTests
 
     <Fact>
     Public Sub ZeroVelocityIsRejectedAndCancelKeepsTheModel()
-        PrevData = False
+        ' A model is loaded, so View and Edit must still show it after a cancelled New.
+        PrevData = True
         ChkErr = 0
         nLayers = 2
         Dim old(2) As Model_1D_Info
@@ -65,16 +69,14 @@ Public Class Input1DTests
                                          Fill(f, rows)
                                          CType(f, frmInput1D).cmdAccept.PerformClick()
                                      End Sub, Action(Of Form)), "OK", "Cancel")
-            Dim frm As New frmInput1D
-            frm.ShowDialog()
+            Call New frmMain().mnu1DModelNew.PerformClick()
             Assert.Equal(3, d.Seen.Count)
             Assert.StartsWith("Data Error", d.Seen(1))
             Assert.Contains("Velocity value for layer 2 is invalid!", d.Seen(1))
             Assert.StartsWith("One-dimensional Model Input", d.Seen(2))
         End Using
 
-        Assert.Equal(1, CInt(ChkErr))
-        ChkErr = 0
+        Assert.True(PrevData)
         Assert.Equal(2, nLayers)
         Assert.Same(old, Layer)
     End Sub

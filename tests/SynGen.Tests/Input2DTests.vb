@@ -20,7 +20,8 @@ Public Class Input2DTests
                        Next
                        frm.sprdDist.Sheets(0).Cells(i, 0).Text = (i * 500).ToString
                    Next
-                   If thickness Then frm.optThk.Checked = True Else frm.optDep.Checked = True
+                   ' Depth is the default for a new model.
+                   If thickness Then frm.optThk.Checked = True
                    Dim depths As String(,) = If(thickness, {{"200", "250", "300"}, {"300", "350", "400"}}, {{"200", "250", "300"}, {"500", "600", "700"}})
                    For i = 0 To 1
                        For j = 0 To 2
@@ -85,7 +86,7 @@ Public Class Input2DTests
     End Sub
 
     <Fact>
-    Public Sub BlankVelocityIsRefusedAndCancelKeepsTheModel()
+    Public Sub BadEntriesAreRefusedAndCancelKeepsTheModel()
         Using d As New Dialogs(Fill(False, "3000"), "Accept")
             Dim frm As New frmInput2D
             frm.ShowDialog()
@@ -95,6 +96,14 @@ Public Class Input2DTests
             frm.ShowDialog()
             Assert.Contains("Velocity value for layer 2 is invalid!", d.Seen(2))
             Assert.StartsWith("Two-dimensional Model Input", d.Seen(3))
+        End Using
+        Using d As New Dialogs(CType(Sub(f As Form)
+                                         Fill(True, "3000")(f)
+                                         CType(f, frmInput2D).sprdDepths.Sheets(0).Cells(0, 0).Text = "0"
+                                     End Sub, Action(Of Form)), "Accept", "OK", "Cancel")
+            Dim frm As New frmInput2D
+            frm.ShowDialog()
+            Assert.Contains("Thickness value for layer 1 is invalid.", d.Seen(2))
         End Using
         Assert.Equal(1, ChkErr)
         AssertSection()

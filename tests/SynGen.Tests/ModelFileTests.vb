@@ -136,6 +136,22 @@ Public Class ModelFileTests
     End Sub
 
     <Fact>
+    Public Sub SaveWithoutAFileNameIsReportedAndClearsTheFlag()
+        Dim main As New frmMain
+        Using d As New Dialogs("OK")
+            Invoke(main, "Read1DModelFile", WriteTemp(Model1D, ".1dm"))
+        End Using
+        ModelType = "1D"
+        ProjFileName = ""
+        Using d As New Dialogs("OK")
+            main.mnuSaveFile.PerformClick()
+            Assert.Contains("Save file operation failed", d.Seen.Single())
+        End Using
+        ' The next Open checks ChkErr after its read.
+        Assert.Equal(0, ChkErr)
+    End Sub
+
+    <Fact>
     Public Sub MissingFileIsReportedAndTheModelStays()
         Using d As New Dialogs("OK")
             Invoke(New frmMain, "Read1DModelFile", WriteTemp(Model1D, ".1dm"))

@@ -16,6 +16,18 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub ExitAsksOnceAndNoKeepsTheProgramRunning()
+        Dim clickExit As Action(Of Form) = Sub(f As Form) CType(f, frmMain).mnuExit.PerformClick()
+        Using d As New Dialogs(clickExit, "No", clickExit, "Yes")
+            Dim main As New frmMain
+            main.ShowDialog()
+            Assert.Equal(4, d.Seen.Count)
+            Assert.StartsWith("End Program", d.Seen(1))
+            Assert.StartsWith("End Program", d.Seen(3))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub VersionShowsTheAssemblyVersion()
         Using d As New Dialogs(CType(Sub(f As Form)
                                          Assert.Contains("Version " & GetType(frmVersion).Assembly.GetName().Version.ToString, CType(f, frmVersion).lblVersion.Text)
