@@ -40,9 +40,6 @@ Public Class frmSection
             cmdDrawGeoSec.Enabled = False
             editStrtTime.Text = Seisgram.StrtTime.ToString("####0")
             editEndTime.Text = Seisgram.EndTime.ToString("####0")
-            ' Only 1D seeds Trace times here. 2D gets them when the axes are drawn.
-            Trace.StrtTime = Seisgram.StrtTime
-            Trace.EndTime = Seisgram.EndTime
         ElseIf ModelType = "2D" Then
             ' Initialize start and end times based on current geoseismic section
             editStrtTime.Text = Seisgram.StrtTime.ToString("####0.0")
@@ -64,6 +61,9 @@ Public Class frmSection
             cmdDrawGeoSec.Enabled = True
         End If
 
+        ' The axes are painted before any Draw Traces, so both model types start on the whole record.
+        Trace.StrtTime = Seisgram.StrtTime
+        Trace.EndTime = Seisgram.EndTime
         WiggleTrace = False
         GeoSec = False
     End Sub
@@ -209,6 +209,7 @@ Public Class frmSection
         DialogResult = PrintDialog.ShowDialog()  ' Select the printer to print to
         Try
             If DialogResult = Windows.Forms.DialogResult.OK Then
+                PrintDoc.PrinterSettings = PrintDialog.PrinterSettings  ' Print to the chosen printer with its settings
                 With PageSetupDialog
                     ' The dialog starts from the document's current page settings, and they are
                     ' copied back only on OK.
@@ -452,9 +453,9 @@ Public Class frmSection
         '             Compute record length and number of points
         ' ===============================================================
 
-        ' This implementation handles all values including decimal places
-        Trace.StrtTime = Int(Seisgram.StrtTime)
-        Trace.EndTime = Int(Seisgram.EndTime)
+        ' The times chosen for the section, truncated to whole ms
+        Trace.StrtTime = Int(Trace.StrtTime)
+        Trace.EndTime = Int(Trace.EndTime)
 
         Trace.RecLen = Trace.EndTime - Trace.StrtTime
         Rec_Len = CInt(Trace.RecLen)

@@ -77,6 +77,32 @@ Public Class SectionTests
     End Sub
 
     <Fact>
+    Public Sub OneDSectionDrawsTheChosenTimeWindow()
+        Prepare("1D", 1)
+        Using d As New Dialogs()
+            Dim f As New frmSection
+            f.Show()
+            Application.DoEvents()
+            f.editnTraces.Text = "5"
+            f.chkWiggle.Checked = True
+            f.editStrtTime.Text = "100"
+            f.editEndTime.Text = "300"
+            f.cmdDrawTraces.PerformClick()
+            ' 100 to 300 ms fills the box: the peaks at 140 and 260 ms fall at 1/5 and 4/5 of it,
+            ' and 180 to 220 ms, between the two wavelets, is quiet.
+            Dim w As Integer = f.picSynSection.ClientSize.Width - 1
+            Dim h As Integer = f.picSynSection.ClientSize.Height
+            Assert.True(Ink(f.picSynSection.Image, 0, w, CInt(h * 0.19), CInt(h * 0.21)) > 100)
+            Assert.True(Ink(f.picSynSection.Image, 0, w, CInt(h * 0.42), CInt(h * 0.58)) < 5 * CInt(h * 0.16) * 2)
+            Assert.True(Ink(f.picSynSection.Image, 0, w, CInt(h * 0.79), CInt(h * 0.81)) > 100)
+            ' The column starts at 100 ms, inside the sandstone.
+            Assert.Equal(Color.LightCyan.ToArgb(), CType(f.picGeoSec.Image, Bitmap).GetPixel(5, CInt(h * 0.1)).ToArgb())
+            f.Close()
+            Assert.Empty(d.Seen)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub OneDEndTimeBeyondTheDefinedOneIsRefused()
         Prepare("1D", 1)
         Using d As New Dialogs("OK")
@@ -158,6 +184,22 @@ Public Class SectionTests
             Assert.Empty(d.Seen)
             f.Close()
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub PrintHandsTheChosenPrinterSettingsToTheDocument()
+        Prepare("1D", 1)
+        Dim f As frmSection = Draw(5, True)
+        ' Cancel in Page Setup stops before anything is printed.
+        Using p As New Dialogs(CType(Sub(dialog As Form)
+                                         dialog.Controls.OfType(Of GroupBox).Single(Function(g) g.Text = "Copies").Controls.OfType(Of NumericUpDown).Single().Value = 3
+                                         dialog.Controls.OfType(Of Button).Single(Function(b) b.Text = "OK").PerformClick()
+                                     End Sub, Action(Of Form)), "Cancel")
+            f.cmdPrint.PerformClick()
+            Assert.Equal({"Print", "Page Setup"}, p.Seen.Select(Function(s) s.Split(":"c)(0)))
+        End Using
+        Assert.Equal(3, f.PrintDoc.PrinterSettings.Copies)
+        f.Close()
     End Sub
 
     ' Mono's page settings need an installed printer (here the CUPS PDF queue), even for a bitmap page.
