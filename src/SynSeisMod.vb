@@ -303,6 +303,7 @@ Stage3:
 
         Dim WtPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
         Dim LinePen As New System.Drawing.Pen(System.Drawing.Color.Black, 2)
+        Dim ZeroPen As New System.Drawing.Pen(System.Drawing.Color.Red)
         Dim other As Single
         Dim PtI As Integer
         Dim Strt As Single
@@ -317,7 +318,7 @@ Stage3:
         PicHeight = DrawPic.ClientRectangle.Height
         PicWidth = DrawPic.ClientRectangle.Width
         HfPicY = PicHeight / 2
-        Graphics.DrawLine(New Pen(System.Drawing.Color.Red), Strt, HfPicY, Strt + PicWidth, HfPicY)
+        Graphics.DrawLine(ZeroPen, Strt, HfPicY, Strt + PicWidth, HfPicY)
 
         'Draw wavelet wiggle trace
         Max = -10000000
@@ -344,6 +345,10 @@ Stage3:
             xi = xo
             yi = yo
         Next PtI
+        WtPen.Dispose()
+        LinePen.Dispose()
+        ZeroPen.Dispose()
+        Graphics.Dispose()
 
     End Sub
     ''' <summary>
@@ -517,10 +522,10 @@ Line10:
             Layer(K).RT1way = TT
             Layer(K).RT2way = 2 * Layer(K).RT1way
             ' -- Compute average velocity & root mean square velocity
-            Sum1 = Sum1 + Layer(K).Vel
-            ' This is the plain mean of the interval velocities, not weighted by time. For
-            ' example, 2000 and 3000 give 2500.
-            Layer(K).AveV = Sum1 / K					' -- Average velocity
+            Sum1 = Sum1 + Layer(K).Thk
+            ' This is the depth over the one-way time. For example, 100 at 2000 and 300 at 3000
+            ' give 400 / 150 ms, about 2667.
+            Layer(K).AveV = Sum1 / TT * 1000					' -- Average velocity
             ' Vrms is the square root of sum(v² t) / sum(t) over the layers above. For
             ' example, v 2000 for 100 and v 3000 for 200 gives (4e8 + 1.8e9) / 300 ≈ 7.33e6,
             ' and Vrms ≈ 2708.
@@ -551,7 +556,8 @@ Line10:
         Dim Sum, DR, Sm As Single
         Dim NumPts, nWin, NumPtsArray, Npts As Integer
         Dim i, j, h, k, km, kw, j1, m1, StrtP, Cnt As Integer
-        Dim DL, Mcon, Ndel, MaxVInAV, MinVInAV, Sn As Integer
+        Dim DL, Mcon, Ndel As Integer
+        Dim MaxVInAV, MinVInAV, Sn As Single
 
         Try
 
@@ -936,8 +942,10 @@ Line700:
         Dim bm As Bitmap
         Dim PltGraphics As Graphics
 
-        ' Every call replaces the PictureBox image with a new blank bitmap of the control's size.
+        ' Every call replaces the PictureBox image with a new blank bitmap of the control's size, and
+        ' releases the one it replaces.
         bm = New Bitmap(PltWindow.Width, PltWindow.Height)
+        If PltWindow.Image IsNot Nothing Then PltWindow.Image.Dispose()
         PltWindow.Image = bm
         PltGraphics = Graphics.FromImage(bm)
 

@@ -175,7 +175,8 @@ Public Class frmInput2D
                 If optDep.Checked Then
                     For j = 0 To .ColumnCount - 1
                         For i = 0 To .RowCount - 1
-                            If Val(.Cells(i, j).Text) <= 0 Then
+                            ' A depth must be positive and not above the interface before it.
+                            If Val(.Cells(i, j).Text) <= 0 Or (i > 0 AndAlso Val(.Cells(i, j).Text) < Val(.Cells(i - 1, j).Text)) Then
                                 MessageBox.Show("Depth value for layer " & (i + 1).ToString & " is invalid.", "Input Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                                 Exit Sub
                             End If
@@ -272,9 +273,8 @@ Public Class frmInput2D
                         ' the first thickness.
                         Sec.Thk(1, j) = Sec.Dep(1, j)
                         For i = 2 To NF
-                            ' Depths of 500 and 1200 give 700. The depth check only requires
-                            ' positive values, so a lower depth below a higher one gives a
-                            ' negative thickness here.
+                            ' Depths of 500 and 1200 give 700. The depth check refuses a depth
+                            ' above the one before it, so no thickness is negative.
                             Sec.Thk(i, j) = Sec.Dep(i, j) - Sec.Dep(i - 1, j)
                         Next
                     Next
@@ -330,10 +330,10 @@ Public Class frmInput2D
                     k = k + Sec.IntvTT(i, j)
                     Sec.RT1way(i, j) = k
                     Sec.RT2way(i, j) = Sec.RT1way(i, j) * 2
-                    Vavg = Vavg + Sec.Vel(i)
-                    ' This is a plain mean of layer velocities by count, not weighted by time.
-                    ' Velocities 2000 and 3000 give 2500.
-                    Sec.AveV(i, j) = Vavg / i
+                    Vavg = Vavg + Sec.Thk(i, j)
+                    ' Average velocity is the depth over the one-way time. 100 at 2000 and 300
+                    ' at 3000 give 400 / 150 ms, about 2667.
+                    Sec.AveV(i, j) = Vavg / k * 1000
                     Tsum = Tsum + Sec.Vel(i) * Sec.Vel(i) * Sec.IntvTT(i, j)
                     ' RMS velocity is sqrt(sum of v^2 * t / sum of t) over the layers so far.
                     ' Velocities 2000 and 3000, each with t = 100, give sqrt(1.3e9 / 200), about

@@ -100,6 +100,8 @@ Public Class frmMain
 			mnu1DModelView.Enabled = True
 			mnu2DModelView.Enabled = False
 			ModelType = "1D"
+			' -- A new model has no file yet, so Save cannot overwrite the last one opened
+			ProjFileName = ""
 			' The View and Edit branches open the same input form without touching PrevData, so it
 			' stays True from here.
 			PrevData = True
@@ -137,6 +139,8 @@ Public Class frmMain
 			mnu1DModelView.Enabled = False
 			mnu2DModelView.Enabled = True
 			ModelType = "2D"
+			' -- A new model has no file yet, so Save cannot overwrite the last one opened
+			ProjFileName = ""
 			PrevData = True
 			StatusBar.Text = "Select a menu item"
 
@@ -286,7 +290,8 @@ Public Class frmMain
 			' *********************************************
 			If ModelType = "1D" Then
 				StatusBar.Text = "Save current one-dimensional model data set to an existing file"
-				' This writes to ProjFileName, the last file opened or saved under a new name.
+				' This writes to ProjFileName, the last file opened or saved under a new name; after
+				' New it is empty and the save fails.
 				Save1DModel(ProjFileName)
 			ElseIf ModelType = "2D" Then
 				StatusBar.Text = "Save current two-dimensional model data set to an existing file"
@@ -745,8 +750,9 @@ Public Class frmMain
 					TX = TX + Sec.IntvTT(K, D)
 					Sec.RT1way(K, D) = TX
 					Sec.RT2way(K, D) = Sec.RT1way(K, D) * 2
-					T1 = T1 + Sec.Vel(K)
-					Sec.AveV(K, D) = T1 / K
+					T1 = T1 + Sec.Thk(K, D)
+					' Average velocity: the depth over the one-way time
+					Sec.AveV(K, D) = T1 / TX * 1000
 					T2 = T2 + Sec.Vel(K) * Sec.Vel(K) * Sec.IntvTT(K, D)
 					' If the top layer of a trace has zero thickness, TX is zero and T2 / TX is
 					' 0/0. On Singles this gives NaN, not an exception.

@@ -44,6 +44,7 @@ Public Class frmModel2D
         Dim scaleTickLen As Single
         Dim x As Single, y As Single
         Dim pe As Pen 'the pen to draw the shapes
+        Dim br As New SolidBrush(Color.Black) 'the brush for all labels
         Dim f1 As System.Drawing.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Bold)
         Dim fLabel As System.Drawing.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Bold) 'font to use in labeling the axis
         Dim refG As System.Drawing.Graphics
@@ -84,7 +85,7 @@ Public Class frmModel2D
             ' Labels are right-aligned to end 1.5 tick lengths left of the tick.
             txtPx = px - labelTextsize.Width - (1.5! * scaleTickLen)
             txtPy = py - (labelTextsize.Height / 2)
-            refG.DrawString(tickText, f1, New SolidBrush(Color.Black), txtPx, txtPy) 'draw the tick label
+            refG.DrawString(tickText, f1, br, txtPx, txtPy) 'draw the tick label
 
             'Right side ticks
             px = x + picGeoSec.Width + scaleTickLen
@@ -92,7 +93,7 @@ Public Class frmModel2D
             refG.DrawLine(pe, px, py, px + scaleTickLen, py) 'draw the tick mark
             txtPx = px + (1.5! * scaleTickLen)
             txtPy = py - (labelTextsize.Height / 2)
-            refG.DrawString(tickText, f1, New SolidBrush(Color.Black), txtPx, txtPy) 'draw the tick label
+            refG.DrawString(tickText, f1, br, txtPx, txtPy) 'draw the tick label
         Next
 
         'Add the axis labels
@@ -113,7 +114,7 @@ Public Class frmModel2D
         txtPy = picGeoSec.Top + ((picGeoSec.Height + labelTextsize.Width) / 2)
         refG.TranslateTransform(txtPx, txtPy)
         refG.RotateTransform(270)
-        refG.DrawString(labelText, fLabel, New SolidBrush(Color.Black), 0, 0)
+        refG.DrawString(labelText, fLabel, br, 0, 0)
         refG.ResetTransform()
 
         'Right label
@@ -123,13 +124,14 @@ Public Class frmModel2D
         txtPy = picGeoSec.Top + ((picGeoSec.Height - labelTextsize.Width) / 2)
         refG.TranslateTransform(txtPx, txtPy)
         refG.RotateTransform(90)
-        refG.DrawString(labelText, fLabel, New SolidBrush(Color.Black), 0, 0)
+        refG.DrawString(labelText, fLabel, br, 0, 0)
 
         'clean up
         refG.Dispose()
         f1.Dispose()
         fLabel.Dispose()
         pe.Dispose()
+        br.Dispose()
     End Sub
 
     Private Sub DrawDistanceAxis()
@@ -138,6 +140,7 @@ Public Class frmModel2D
         Dim scaleTickLen As Integer = 6
         Dim numTicks As Integer = 10
         Dim pe As New Pen(Color.Black, 1)
+        Dim br As New SolidBrush(Color.Black) 'the brush for all labels
         Dim refG As System.Drawing.Graphics
         Dim f1 As System.Drawing.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Bold)
         Dim fLabel As System.Drawing.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Bold) 'font to use in labeling the axis
@@ -171,7 +174,7 @@ Public Class frmModel2D
             labelTextsize = refG.MeasureString(tickText, f1)
             txtPx = px - (labelTextsize.Width / 2)
             txtPy = y + (1.5! * scaleTickLen)
-            refG.DrawString(tickText, f1, New SolidBrush(Color.Black), txtPx, txtPy)
+            refG.DrawString(tickText, f1, br, txtPx, txtPy)
         Next
 
         'Label the axis
@@ -183,10 +186,11 @@ Public Class frmModel2D
         labelTextsize = refG.MeasureString(labelText, fLabel)
         txtPx = x + ((picGeoSec.ClientRectangle.Width - labelTextsize.Width) / 2)
         txtPy = y + (2 * labelTextsize.Height)
-        refG.DrawString(labelText, fLabel, New SolidBrush(Color.Black), txtPx, txtPy)
+        refG.DrawString(labelText, fLabel, br, txtPx, txtPy)
 
         'clean up
         pe.Dispose()
+        br.Dispose()
         refG.Dispose()
         f1.Dispose()
         fLabel.Dispose()
@@ -202,7 +206,7 @@ Public Class frmModel2D
         '    This subroutine expects that the picture box is speced appropriately.
         '    Experimentation will be needed until a more definitive estimate is possible.
 
-        Dim pe As New Pen(Color.Black, 1)
+        Dim pe As New Pen(Color.Black, 2) 'the pen for the boundaries
         Dim refG As System.Drawing.Graphics
         Dim x1 As Single, y1 As Single
         Dim x2 As Single, y2 As Single
@@ -275,11 +279,13 @@ Public Class frmModel2D
             For Pt = 2 To Sec.DistPts
                 x2 = (picGeoSec.ClientRectangle.Width * (Sec.Dist(Pt) / Sec.Tdist))
                 y2 = h2 + v * Sec.Dep(Zone, Pt) / Sec.Tdepth
-                refG.DrawLine(New Pen(Color.Black, 2), x1, y1, x2, y2)
+                refG.DrawLine(pe, x1, y1, x2, y2)
                 x1 = x2
                 y1 = y2
             Next Pt
         Next Zone
+        pe.Dispose()
+        refG.Dispose()
     End Sub
 
     Private Function GetGraphicsObject(ByVal PltWindow As PictureBox) As Graphics
@@ -288,7 +294,8 @@ Public Class frmModel2D
         Dim Picture As New Bitmap(PltWindow.Width, PltWindow.Height)
 
         ' The bitmap covers the full control size including the border, while all drawing uses
-        ' client coordinates.
+        ' client coordinates. The previous paint's bitmap is released first.
+        If PltWindow.Image IsNot Nothing Then PltWindow.Image.Dispose()
         PltWindow.Image = Picture
 
         Dim TempG As Graphics = Graphics.FromImage(Picture)

@@ -31,6 +31,7 @@ Public Class frmPGC
     Private Sub DrawTimeWindowAxis()
 
         Dim AxisPen As New Pen(Color.Black, 1)
+        Dim TextBrush As New SolidBrush(Color.Black)
         Dim TodayFont As New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
         Dim LabelFont As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
         Dim TicLength As Short
@@ -73,7 +74,7 @@ Public Class frmPGC
             StringSize = GraphObj.MeasureString(TimeText, TodayFont)
             TextLeft = xPos - StringSize.Width / 2
             TextTop = bottomTic + TicLength + StringSize.Height * 0.25F
-            GraphObj.DrawString(TimeText, TodayFont, New SolidBrush(Color.Black), TextLeft, TextTop)
+            GraphObj.DrawString(TimeText, TodayFont, TextBrush, TextLeft, TextTop)
 
 
         Next
@@ -83,9 +84,10 @@ Public Class frmPGC
         StringSize = GraphObj.MeasureString(LabelText, LabelFont)
         TextLeft = XOffset + (picPGC.ClientSize.Width - StringSize.Width) / 2
         TextTop = bottomTic + StringSize.Height * 2
-        GraphObj.DrawString(LabelText, LabelFont, New SolidBrush(Color.Black), TextLeft, TextTop)
+        GraphObj.DrawString(LabelText, LabelFont, TextBrush, TextLeft, TextTop)
 
         AxisPen.Dispose()
+        TextBrush.Dispose()
         GraphObj.Dispose()
         TodayFont.Dispose()
         LabelFont.Dispose()
@@ -97,6 +99,7 @@ Public Class frmPGC
         Dim i As Integer
         Dim maxVal, minVal, TickSpacing, xPos, yPos, oldXpos, oldYpos As Single
         Dim GraphObj As Graphics
+        Dim CurvePen As New Pen(Color.Red, 2)
 
         'Setup graph object:
         GraphObj = GetGraphicsObject()
@@ -111,6 +114,8 @@ Public Class frmPGC
             If PGC.Func(i) < minVal Then minVal = PGC.Func(i)
 
         Next
+        ' A constant function has no range to scale, so it is drawn along the bottom edge.
+        If maxVal = minVal Then maxVal = minVal + 1
 
         TickSpacing = picPGC.ClientSize.Width / PGC.nValues
         oldXpos = 0
@@ -124,13 +129,16 @@ Public Class frmPGC
             xPos = i * TickSpacing
             yPos = picPGC.ClientSize.Height - picPGC.ClientSize.Height * (PGC.Func(i) - minVal) / (maxVal - minVal)
 
-            GraphObj.DrawLine(New Pen(Color.Red, 2), oldXpos, oldYpos, xPos, yPos)
+            GraphObj.DrawLine(CurvePen, oldXpos, oldYpos, xPos, yPos)
 
             'Redefine old values:
             oldXpos = xPos
             oldYpos = yPos
 
         Next
+
+        CurvePen.Dispose()
+        GraphObj.Dispose()
 
     End Sub
 
@@ -146,6 +154,8 @@ Public Class frmPGC
         'Set width and height of plot to be that of container picBox
         plotImage = New Bitmap(picPGC.Width, picPGC.Height)
 
+        ' The previous plot's bitmap is released before it is replaced.
+        If picPGC.Image IsNot Nothing Then picPGC.Image.Dispose()
         picPGC.Image = plotImage
 
         'Get handle to image

@@ -83,6 +83,9 @@ Partial Class frmPlot1
 		Next
 		y = picVelDen.ClientRectangle.Height
 		g.DrawLine(DenPen, x, y1, x, y)
+		VelPen.Dispose()
+		DenPen.Dispose()
+		g.Dispose()
 	End Sub
 
 	Private Sub PlotReflCoefficient()
@@ -93,7 +96,9 @@ Partial Class frmPlot1
 		x = picR.ClientRectangle.Width / 2
 		y = 0
 		y1 = picR.ClientRectangle.Height
-		g.DrawLine(New Pen(System.Drawing.Color.Red, 1), x, y, x, y1)
+		Dim CentrePen As New Pen(System.Drawing.Color.Red, 1)
+		g.DrawLine(CentrePen, x, y, x, y1)
+		CentrePen.Dispose()
 
 		x = picR.ClientRectangle.Width / 2
 		For ln = 1 To nLayers - 1
@@ -103,6 +108,8 @@ Partial Class frmPlot1
 			x1 = x + (picR.ClientRectangle.Width / 2) * (Layer(ln).R / ScaleEnd)
 			g.DrawLine(RefPen, x, y, x1, y)
 		Next
+		RefPen.Dispose()
+		g.Dispose()
 	End Sub
 
 	Private Sub DrawDepthAxis()
@@ -280,6 +287,10 @@ Partial Class frmPlot1
 			String_y = CInt(y0 - TicLen - (1.25 * StringPixelHeight))
 			g.DrawString(StringLabel, DenFont, New SolidBrush(System.Drawing.Color.Green), String_x, String_y)
 		Next
+		g.Dispose()
+		DenFont.Dispose()
+		AxisFont.Dispose()
+		AxisPen.Dispose()
 	End Sub
 
 	Private Sub DrawVelocityAxis()
@@ -333,6 +344,10 @@ Partial Class frmPlot1
 			String_y = CInt(y0 + TicLen + (0.25 * StringPixelHeight))
 			g.DrawString(StringLabel, VelFont, New SolidBrush(System.Drawing.Color.Red), String_x, String_y)
 		Next
+		g.Dispose()
+		VelFont.Dispose()
+		AxisFont.Dispose()
+		AxisPen.Dispose()
 	End Sub
 
 	Private Sub DrawReflectionCoefficentAxis()
@@ -385,15 +400,21 @@ Partial Class frmPlot1
 			String_y = CInt(y0 - TicLen - (1.25 * StringPixelHeight))
 			g.DrawString(StringLabel, ValFont, New SolidBrush(System.Drawing.Color.Black), String_x, String_y)
 		Next
+		g.Dispose()
+		ValFont.Dispose()
+		AxisFont.Dispose()
+		AxisPen.Dispose()
 	End Sub
 
 	''' <summary>
-	''' Each call puts a new bitmap into the box's Image, so every paint replaces the earlier plot.
-	''' Velocity and density share one bitmap because both are drawn through one call.
+	''' Each call puts a new bitmap into the box's Image, so every paint replaces the earlier plot,
+	''' whose bitmap is released. Velocity and density share one bitmap because both are drawn
+	''' through one call. The caller disposes the returned Graphics.
 	''' </summary>
 	Private Function GetGraphicsObject(ByVal PltWindow As PictureBox) As Graphics
 		Dim g As Graphics
 		Dim b As New Bitmap(PltWindow.Width, PltWindow.Height)
+		If PltWindow.Image IsNot Nothing Then PltWindow.Image.Dispose()
 		PltWindow.Image = b
 		g = Graphics.FromImage(b)
 		Return g

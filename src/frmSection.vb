@@ -173,12 +173,13 @@ Public Class frmSection
             ' ************************* End Draw Traces ***********************************
             ' *****************************************************************************
             cmdPrint.Enabled = True
-            Graphic.Dispose()
 
         Catch ex As Exception    ' If this error gets thrown
             Msg = "Plot operation failed!  Form incomplete." & ControlChars.CrLf & ex.Message
             MessageBox.Show(Msg, "Plotting Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
+        Finally
+            Graphic.Dispose()
         End Try
 
     End Sub
@@ -585,6 +586,7 @@ Public Class frmSection
             Gr.DrawString(Tstr, fntTimeTitle, New SolidBrush(Color.Black), 0, 0)
 
         End If
+        Gr.Dispose()
 
     End Sub
     ''' <summary>
@@ -700,10 +702,10 @@ Public Class frmSection
                     End If
                 End If
             End If
+            ' Stop once a layer reaches the bottom of the column, where Yend is clamped. It is
+            ' not counted, so no half-space is drawn below the column.
+            If Yend >= picGeoSec.ClientRectangle.Height Then Exit For
             findex = findex + 1
-
-            ' Stop once a layer reaches the bottom of the column
-            If Yend > picGeoSec.ClientRectangle.Height Then Exit For
         Next
 
         ' If all layers were drawn, draw the half-space below the last layer to the bottom of the picture box
@@ -930,9 +932,8 @@ Public Class frmSection
                 k = NN(i) - 1 + j
                 ' The limit is the same expression as Trace.NumPts, so k never passes the last row
                 ' of SynTraces. For example, EndTime 500 and SampIntv 2 give a limit of 251. Exit
-                ' Sub ends the whole trace, so every interface after the first one whose wavelet
-                ' overruns is skipped, even if its time is earlier.
-                If k > (Trace.EndTime / Wavelet.SampIntv + 1) Then Exit Sub
+                ' For ends only this interface's wavelet; the later interfaces are still added.
+                If k > (Trace.EndTime / Wavelet.SampIntv + 1) Then Exit For
                 SynTraces(k, nCol) = (RC(i) * Wavelet.AmpFC(j)) + SynTraces(k, nCol)
             Next
         Next
@@ -966,6 +967,8 @@ Public Class frmSection
         Dim LineNumber As Integer
         Dim Ndist, Lay As Integer
         Dim Gr As System.Drawing.Graphics
+        Dim TrPen As New System.Drawing.Pen(Color.Black, 1.0!)
+        Dim AreaPen As New System.Drawing.Pen(Color.Black, 2.0!)
 
         ' ============================================================================================
         '                    Set up drawing surface for drawing data
@@ -1042,10 +1045,10 @@ Public Class frmSection
                 LineNumber = LineNumber + 1
                 s_X = R2 + (R1 * (SynTraces(i, j) / MaxAmp))
                 s_Y = T2 + (LineNumber * TimeInterv)
-                Gr.DrawLine(New System.Drawing.Pen(Color.Black, 1.0!), g_X, g_Y, s_X, s_Y)
+                Gr.DrawLine(TrPen, g_X, g_Y, s_X, s_Y)
                 If WiggleTrace = False Then   ' Make variable area traces
                     If s_X > R2 Then   ' Fill variable area
-                        Gr.DrawLine(New System.Drawing.Pen(Color.Black, 2.0!), g_X, g_Y, R2, s_Y)
+                        Gr.DrawLine(AreaPen, g_X, g_Y, R2, s_Y)
                     End If
                 End If
                 g_X = s_X
@@ -1085,6 +1088,8 @@ Public Class frmSection
 
         DrawTimeLines(Gr)  ' Draw light gray timelines - see DrawTimeLines procedure for details
 
+        TrPen.Dispose()
+        AreaPen.Dispose()
         Gr.Dispose()
 
     End Sub
@@ -1199,7 +1204,9 @@ Public Class frmSection
         e.Graphics.DrawLine(TrPen, Yt, Strt_Y, Yt + TickHt, Strt_Y)
     Next
 
-    For n = 0 To Rec_Len
+    ' Labels are placed from the unshifted top, up to the end time, as on the left axis.
+    Xt = PrntStrt_Y
+    For n = 0 To Rec_Len + 1
         If (Trace.StrtTime + n) Mod 10 = 0 Then
             Strt_Y = Xt + (n * TimeInterv)
             StrtX = Yt + (1.5 * TickHt)
@@ -1237,6 +1244,7 @@ Public Class frmSection
     ' =======================================================================
 
     Xt = PrntStrt_Y
+    Rec_Len = CInt(Trace.RecLen)
 
     If Trace.StrtTime Mod 2 Then
         Xt = PrntStrt_Y + TimeInterv
@@ -1784,10 +1792,10 @@ End Sub
             End If
 
 
+            ' Stop once a layer reaches the bottom of the column, where BotY is clamped. It is
+            ' not counted, so no half-space is drawn below the column.
+            If BotY >= PrntStrt_Y + yAxisIN Then Exit For
             findex = findex + 1
-
-            ' Stop once a layer reaches the bottom of the column
-            If BotY > PrntStrt_Y + yAxisIN Then Exit For
 
 
         Next i
@@ -1830,6 +1838,7 @@ End Sub
         ' ----------------------------------------------------------------
         '         Create a Graphics object to draw the data
         ' ----------------------------------------------------------------
+        If PltWindow.Image IsNot Nothing Then PltWindow.Image.Dispose()  ' Release the bitmap it replaces
         PltWindow.Image = TmpPic
         Dim gr As Graphics = Graphics.FromImage(TmpPic)
         Return gr

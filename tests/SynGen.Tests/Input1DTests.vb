@@ -1,7 +1,7 @@
 Public Class Input1DTests
 
     ''' <summary>Sets the layer count, metric units and the cells of frmInput1D's sheet.</summary>
-    Private Shared Sub Fill(ByVal f As Form, ByVal rows As String()())
+    Friend Shared Sub Fill(ByVal f As Form, ByVal rows As String()())
         Dim frm As frmInput1D = CType(f, frmInput1D)
         ' A new model starts in engineering units, as frmInput2D does.
         Assert.True(frm.optEng.Checked)
@@ -46,8 +46,8 @@ Public Class Input1DTests
         Assert.Equal(80.0, Layer(2).IntvTT, 3)
         Assert.Equal(230.0, Layer(3).RT1way, 3)
         Assert.Equal(460.0, Layer(3).RT2way, 3)
-        ' Mean of 2000, 2500, 3000; Vrms = sqrt((4e6 * 50 + 6.25e6 * 80 + 9e6 * 100) / 230).
-        Assert.Equal(2500.0, Layer(3).AveV, 2)
+        ' Depth 600 over 230 ms one way; Vrms = sqrt((4e6 * 50 + 6.25e6 * 80 + 9e6 * 100) / 230).
+        Assert.Equal(600 / 0.23, Layer(3).AveV, 1)
         Assert.Equal(2320.48, Layer(2).Vrms, 2)
         Assert.Equal(2637.52, Layer(3).Vrms, 2)
     End Sub

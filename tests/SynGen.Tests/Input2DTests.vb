@@ -41,6 +41,7 @@ Public Class Input2DTests
         Assert.Equal((3000 * 2.4F - 2000 * 2.1F) / (3000 * 2.4F + 2000 * 2.1F), Sec.R(1), 5)
         Assert.Equal(2 * (150.0F + 400.0F / 3), Sec.RT2way(2, 3), 2)
         Assert.Equal(Math.Sqrt((2000.0 ^ 2 * 150 + 3000.0 ^ 2 * 400 / 3) / (150 + 400 / 3)), Sec.Vrms(2, 3), 0)
+        Assert.Equal(700 / (0.15 + 0.4 / 3), Sec.AveV(2, 3), 0)
         Assert.Equal("Limestone", Sec.Lith(3))
     End Sub
 

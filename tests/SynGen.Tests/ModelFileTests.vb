@@ -90,6 +90,8 @@ Public Class ModelFileTests
         ' trace 3: 300 m at 2000 m/s = 150 ms, 400 m at 3000 m/s = 133.3 ms, one way
         Assert.Equal(2 * (150.0F + 400.0F / 3), Sec.RT2way(2, 3), 2)
         Assert.Equal(Math.Sqrt((2000.0 ^ 2 * 150 + 3000.0 ^ 2 * 400 / 3) / (150 + 400 / 3)), Sec.Vrms(2, 3), 0)
+        ' Depth over one-way time
+        Assert.Equal(700 / (0.15 + 0.4 / 3), Sec.AveV(2, 3), 0)
     End Sub
 
     <Fact>
@@ -136,17 +138,22 @@ Public Class ModelFileTests
     End Sub
 
     <Fact>
-    Public Sub SaveWithoutAFileNameIsReportedAndClearsTheFlag()
+    Public Sub SaveAfterNewIsReportedKeepsTheOpenedFileAndClearsTheFlag()
         Dim main As New frmMain
-        Using d As New Dialogs("OK")
-            Invoke(main, "Read1DModelFile", WriteTemp(Model1D, ".1dm"))
+        Dim opened As String = WriteTemp(Model1D, ".1dm")
+        Using d As New Dialogs(ChooseFile(opened), "OK")
+            main.mnu1DModelOpen.PerformClick()
         End Using
-        ModelType = "1D"
-        ProjFileName = ""
+        Dim rows As String()() = {New String() {"50", "1500", "2.0", "Sand"}, New String() {"", "2000", "2.2", "Clay"}}
+        Using d As New Dialogs(CType(Sub(f As Form) Input1DTests.Fill(f, rows), Action(Of Form)), "Accept")
+            main.mnu1DModelNew.PerformClick()
+        End Using
+        ' The new model has no file name yet.
         Using d As New Dialogs("OK")
             main.mnuSaveFile.PerformClick()
             Assert.Contains("Save file operation failed", d.Seen.Single())
         End Using
+        Assert.Equal(Model1D, File.ReadAllText(opened))
         ' The next Open checks ChkErr after its read.
         Assert.Equal(0, ChkErr)
     End Sub

@@ -72,6 +72,31 @@ Public Class SynWaveTests
     End Sub
 
     <Fact>
+    Public Sub PgcStartingAtTheRecordEndDrawsItsOneValue()
+        Set1DModel()
+        Dim red As Integer
+        Using d As New Dialogs(Fill("PGC"), "Accept",
+                               CType(Sub(f As Form)
+                                         CType(f, frmPGCInput).editStrtTime.Text = "300"
+                                         CType(f, frmPGCInput).editGainTime.Text = "400"
+                                     End Sub, Action(Of Form)), "Accept",
+                               CType(Sub(f As Form)
+                                         f.Refresh()
+                                         Dim bmp = CType(CType(f, frmPGC).picPGC.Image, Bitmap)
+                                         For x = 0 To bmp.Width - 1
+                                             For y = 0 To bmp.Height - 1
+                                                 If bmp.GetPixel(x, y).ToArgb() = Color.Red.ToArgb() Then red += 1
+                                             Next
+                                         Next
+                                     End Sub, Action(Of Form)), "Close")
+            Call New frmSynWave().ShowDialog()
+            Assert.DoesNotContain(d.Seen, Function(s) s.Contains("Plot operation failed"))
+        End Using
+        Assert.Equal(1, PGC.nValues)
+        Assert.True(red > 100)
+    End Sub
+
+    <Fact>
     Public Sub SgcRampsTheGainOverItsSegment()
         Set1DModel()
         Dim fixedAmp = FixedTrace()
@@ -103,8 +128,24 @@ Public Class SynWaveTests
         End Using
         Assert.Equal(0, ChkErr)
         Assert.Equal(AGC.Func(91) * fixedAmp(91), Seisgram.Amp(91), 3)
+        ' The curve is scaled by its own maximum, which is not a whole number.
+        Assert.Equal(1.0F, AGC.Func.Max(), 5)
         Assert.NotEqual(AGC.Func(26), AGC.Func(91))
         Assert.NotEqual(fixedAmp(91), Seisgram.Amp(91))
+    End Sub
+
+    <Fact>
+    Public Sub AgcBlankEntryIsRefusedAndChangesNothing()
+        Set1DModel()
+        AGC.StrtTime = 77
+        ' The AGC fields start empty.
+        Using d As New Dialogs(Fill("AGC"), "Accept", "Accept", "OK", "Cancel")
+            Call New frmSynWave().ShowDialog()
+            Assert.Contains(d.Seen, Function(s) s.Contains("AGC parameters are invalid."))
+        End Using
+        Assert.Equal(77.0F, AGC.StrtTime)
+        Assert.Equal(1, ChkErr)
+        ChkErr = 0
     End Sub
 
     <Fact>
