@@ -3,6 +3,8 @@ Public Class Input2DTests
 
     Public Sub New()
         ChkErr = 0
+        ' Each test enters a new model, as File > New does; an earlier test may leave PrevData set.
+        PrevData = False
     End Sub
 
     ''' <summary>Fills frmInput2D as a user would: 3 metric layers at 3 distance points.</summary>
