@@ -301,14 +301,13 @@ Stage3:
 
         'The following function draws a wavelet seismogram
 
-        Dim WtPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
         Dim LinePen As New System.Drawing.Pen(System.Drawing.Color.Black, 2)
         Dim ZeroPen As New System.Drawing.Pen(System.Drawing.Color.Red)
-        Dim other As Single
+        Dim MaxAbs As Single
         Dim PtI As Integer
         Dim Strt As Single
         Dim Max, Min, Intv As Single, HfPicY As Single
-        Dim DeltaY As Single = 0, DeltaX, xi, yi, xo, yo As Single
+        Dim DeltaX As Single = 0, DeltaY, xi, yi, xo, yo As Single
         Dim PicWidth, PicHeight As Single
         Dim Graphics As Graphics
 
@@ -327,25 +326,24 @@ Stage3:
             If Amp(PtI) >= Max Then Max = Amp(PtI)
             If Amp(PtI) < Min Then Min = Amp(PtI)
         Next PtI
-        ' other is the largest magnitude, so the peak reaches the top or bottom edge of the
+        ' MaxAbs is the largest magnitude, so the peak reaches the top or bottom edge of the
         ' picture.
-        If Max >= Math.Abs(Min) Then other = Max
-        If Math.Abs(Min) > Max Then other = Math.Abs(Min)
+        If Max >= Math.Abs(Min) Then MaxAbs = Max
+        If Math.Abs(Min) > Max Then MaxAbs = Math.Abs(Min)
 
-        DeltaY = 0        'Adjust center point off 
+        DeltaX = 0        'Adjust center point off 
         HfPicY = PicHeight / 2
         Intv = PicWidth / Pts
-        DeltaX = PicHeight / 2
+        DeltaY = PicHeight / 2
         xi = 0
-        yi = DeltaX - (HfPicY * (Amp(1) / other))
+        yi = DeltaY - (HfPicY * (Amp(1) / MaxAbs))
         For PtI = 2 To Pts
-            xo = DeltaY + (PtI * Intv)
-            yo = DeltaX - (HfPicY * (Amp(PtI) / other))
+            xo = DeltaX + (PtI * Intv)
+            yo = DeltaY - (HfPicY * (Amp(PtI) / MaxAbs))
             Graphics.DrawLine(LinePen, xi, yi, xo, yo)
             xi = xo
             yi = yo
         Next PtI
-        WtPen.Dispose()
         LinePen.Dispose()
         ZeroPen.Dispose()
         Graphics.Dispose()
