@@ -356,15 +356,9 @@ Stage3:
 
         Dim Lyr As Integer
         Dim TempVal, Attentn As Single
-        Dim Den() As Single 'Density array
-        Dim Attn() As Single 'Attenuation array
+        Dim Spreading() As Single 'Spreading factor of each interface
 
-        ReDim Den(NL + 1)
-        ReDim Attn(NL + 1)
-
-        For Lyr = 1 To NL
-            Attn(Lyr) = 1.0
-        Next Lyr
+        ReDim Spreading(NL + 1)
 
         Attentn = 1.0
         RCattn(1) = RC(1)
@@ -373,7 +367,6 @@ Stage3:
         ' and RC(2) = 0.1 give RCattn(2) = 0.96 * 0.1 = 0.096.
         For Lyr = 2 To NL
             TempVal = 1.0 - (RC(Lyr - 1) ^ 2)
-            Attn(Lyr - 1) = TempVal
             Attentn = TempVal * Attentn
             RCattn(Lyr) = (Attentn * RC(Lyr)) 'This equation is reverse of that found in text so that RC1 remains unchanged
         Next Lyr
@@ -381,8 +374,8 @@ Stage3:
         ' Each coefficient is divided by twice its depth, so Dep must be nonzero. A depth of 100
         ' scales 0.096 to 0.00048.
         For Lyr = 1 To NL
-            Den(Lyr) = 0.5 / Dep(Lyr)
-            RCattn(Lyr) = (Den(Lyr) * RCattn(Lyr))
+            Spreading(Lyr) = 0.5 / Dep(Lyr)
+            RCattn(Lyr) = (Spreading(Lyr) * RCattn(Lyr))
         Next Lyr
 
     End Sub
