@@ -464,16 +464,6 @@ Line10:
         MaxValue = Max
 
     End Function
-    Function MinValue(ByRef ZZ() As Single, ByRef n As Short) As Single
-        Dim j As Short
-        Dim Min As Single
-        Min = 10000000000.0#
-        For j = 1 To n
-            If ZZ(j) <= Min Then Min = ZZ(j)
-        Next j
-        MinValue = Min
-
-    End Function
     ''' <summary>
     ''' Derives Dep, Z, R, IntvTT, RT1way, RT2way, AveV and Vrms of Layer(1 to nLayers) from Thk, Vel
     ''' and Den. nLayers and nFaces must be set first. Read1DModelFile and frmInput1D call it.
@@ -532,23 +522,23 @@ Line10:
         Dim xWins() As Single 'Start point of each AGC window
         Dim vals() As Single
         Dim val3() As Single
-        Dim Flret() As Single
-        Dim MtxCoc(,) As Single
+        Dim RMSExt() As Single
+        Dim SincMtx(,) As Single
         Dim Coef() As Single
-        Dim CalcPad() As Single
-        Dim AvgPad() As Single
+        Dim ConvTerm() As Single
+        Dim GainFunc() As Single
         Dim StrtT, EndT, SampIntv As Single
-        Dim AGC_StrtPt, AGC_LeadPt, AGC_EndPt, AGC_Win_Length As Single
-        Dim NumPtsArr, StrtPt, ValsRMS, NumPtMax As Single
+        Dim AGC_StrtTime, AGC_LeadTime, AGC_LagTime, AGC_Win_Length As Single
+        Dim StrtPt, ValsRMS, NumPtMax As Single
         Dim Incr, dT, EndP As Single
-        Dim vals2, TRMS, AvgRMS As Single
-        Dim StrtDep, StrtDN0, TBTW As Single
+        Dim vals2, AvgRMS As Single
+        Dim RMSRise, TrendVal As Single
         Dim r, g, Ti, mLat As Single
         Dim Sum, DR, Sm As Single
         Dim NumPts, nWin, NumPtsArray, Npts As Integer
         Dim i, j, h, k, km, kw, j1, m1, StrtP, Cnt As Integer
         Dim DL, Mcon, Ndel As Integer
-        Dim MaxVInAV, MinVInAV, Sn As Single
+        Dim MaxVInAV, Sn As Single
 
         Try
 
@@ -564,15 +554,14 @@ Line10:
                 NumPts = Trace.NumPts
             End If
             SampIntv = Wavelet.SampIntv
-            AGC_StrtPt = AGC.StrtTime
-            AGC_LeadPt = AGC.LeadTime
-            AGC_EndPt = AGC.LagTime
+            AGC_StrtTime = AGC.StrtTime
+            AGC_LeadTime = AGC.LeadTime
+            AGC_LagTime = AGC.LagTime
 
-            NumPtsArr = ((EndT - StrtT) / SampIntv) + 1
-            StrtPt = ((AGC_StrtPt - StrtT) / SampIntv) + 1
+            StrtPt = ((AGC_StrtTime - StrtT) / SampIntv) + 1
 
-            'Note: AGC_LeadPt & AGC_EndPt represent the times in ms, like SampIntv
-            AGC_Win_Length = AGC_EndPt + AGC_LeadPt
+            'Note: the lead and lag times are in ms, like SampIntv
+            AGC_Win_Length = AGC_LagTime + AGC_LeadTime
             AGC.WinLen = AGC_Win_Length
 
             ' With lag 100 ms, lead 100 ms and a sample interval of 2 ms, the window is 200 ms
@@ -584,14 +573,14 @@ Line10:
             dT = Incr / SampIntv 'Window step in points
 
             ' Int truncates, so a trailing part shorter than one step gets no window.
-            nWin = Int((EndT - AGC_StrtPt) / Incr) 'Tells us the number of windows
-            EndP = AGC_StrtPt + Incr * (nWin - 1) 'Recalculate the endpoint in the last rolling window
+            nWin = Int((EndT - AGC_StrtTime) / Incr) 'Tells us the number of windows
+            EndP = AGC_StrtTime + Incr * (nWin - 1) 'Recalculate the endpoint in the last rolling window
             If EndP <= EndT Then GoTo Line200
             nWin = nWin - 1 'because end point is greater than end time of data
-            EndP = AGC_StrtPt + Incr * (nWin - 1) 'Recalculate the endpoint in the last rolling window
+            EndP = AGC_StrtTime + Incr * (nWin - 1) 'Recalculate the endpoint in the last rolling window
 
 Line200:
-630:        AGC.nWin = nWin
+            AGC.nWin = nWin
             AGC.EndTime = EndP
 
             If AGC.EndTime > EndT Then
@@ -601,7 +590,7 @@ Line200:
             End If
 
             NumPtsArray = (EndP - StrtT) / SampIntv + 1 'Last point of the AGC function in the seismogram
-            Npts = (EndP - AGC_StrtPt) / SampIntv + 1 'Total Number of points
+            Npts = (EndP - AGC_StrtTime) / SampIntv + 1 'Total Number of points
             AGC.nValues = Npts
 
             ReDim RMS(nWin + 1)
@@ -611,10 +600,10 @@ Line200:
             ' The first window starts the lag time before the AGC start. The AGC start must
             ' therefore lie at least the lag after the first sample, or the index drops below 1
             ' and the Catch block runs.
-            xWins(1) = StrtPt - (AGC_EndPt / SampIntv)  '& Compute the beginning of the windows to be rolled along (xWins)
+            xWins(1) = StrtPt - (AGC_LagTime / SampIntv)  ' Compute the beginning of the windows to be rolled along (xWins)
             For j = 2 To nWin
-                xWins(j) = xWins(j - 1) + dT '& Compute all the beginnings of the windows to
-                '& be rolled along (xWins)
+                xWins(j) = xWins(j - 1) + dT ' Compute all the beginnings of the windows to
+                ' be rolled along (xWins)
             Next j
 
 
@@ -623,14 +612,13 @@ Line200:
                 vals2 = 0
                 For i = 1 To ValsRMS
                     StrtP = StrtP + 1
-                    '& Compute the value of each sample of all the AGC function windows, 
-                    '& Find the Root Mean Square (RMS) value of each window
+                    ' Compute the value of each sample of all the AGC function windows, 
+                    ' Find the Root Mean Square (RMS) value of each window
                     vals(i) = Amp(StrtP)
 
                     vals2 = vals(i) + vals2
                 Next i
-                TRMS = vals2
-                AvgRMS = TRMS / ValsRMS
+                AvgRMS = vals2 / ValsRMS
 
                 vals2 = 0
                 For i = 1 To ValsRMS
@@ -638,22 +626,21 @@ Line200:
                     val3(i) = val3(i) * val3(i)
                     vals2 = vals2 + val3(i)
                 Next i
-                TRMS = vals2
                 ' This is the square root of the summed squared deviations from the window mean.
                 ' It is not divided by the window size, so it grows with ValsRMS.
-                RMS(j) = Math.Sqrt(TRMS)
+                RMS(j) = Math.Sqrt(vals2)
             Next j
 
             DL = nWin - 1
-            StrtDep = RMS(nWin) - RMS(1)
-            dT = StrtDep / DL
-            StrtDN0 = RMS(1)
+            RMSRise = RMS(nWin) - RMS(1)
+            dT = RMSRise / DL
+            TrendVal = RMS(1)
             ReDim RMS2(nWin + 1)
             ' This removes the straight line from RMS(1) to RMS(nWin). RMS2(1) and RMS2(nWin) stay
             ' zero from the ReDim, which the odd extension below relies on.
             For j = 2 To DL
-                StrtDN0 = StrtDN0 + dT
-                RMS2(j) = RMS(j) - StrtDN0
+                TrendVal = TrendVal + dT
+                RMS2(j) = RMS(j) - TrendVal
             Next j
 
             ' Mcon is the number of points interpolated between adjacent window centres, rounded
@@ -661,24 +648,23 @@ Line200:
             ' 1 = 501 values.
             Mcon = (Npts - nWin) / (nWin - 1)
             mLat = Mcon + 1
-            TBTW = PIE / DL
             NumPtMax = (nWin * 2) - 1
             MaxVInAV = DL * 2
-            ReDim Flret(NumPtMax + 1)
+            ReDim RMSExt(NumPtMax + 1)
 
             For i = 1 To nWin
-                Flret(i) = RMS2(i)
+                RMSExt(i) = RMS2(i)
             Next i
             h = 0
-            ' The negated values are appended in reverse, so Flret is odd about its ends. Because
+            ' The negated values are appended in reverse, so RMSExt is odd about its ends. Because
             ' RMS2 is zero at both ends, the extension has no jump.
             For i = DL To 1 Step -1
                 h = h + 1
-                Flret(i + nWin) = -RMS2(h)
+                RMSExt(i + nWin) = -RMS2(h)
             Next i
 
             'Compute the coefficents Fr(k,n)
-            ReDim MtxCoc(MaxVInAV + 1, Mcon + 1)
+            ReDim SincMtx(MaxVInAV + 1, Mcon + 1)
 
             For j = 1 To MaxVInAV
                 For k = 1 To Mcon
@@ -686,21 +672,21 @@ Line200:
                     g = j - nWin + 1
                     Ti = PIE * (r - g)
                     ' This is a periodic sinc kernel over MaxVInAV = 2 * DL samples. It
-                    ' interpolates the odd-extended series in Flret at fractional position k /
+                    ' interpolates the odd-extended series in RMSExt at fractional position k /
                     ' mLat between window centres.
-                    MtxCoc(j, k) = Math.Sin(Ti) / (MaxVInAV * Math.Tan(Ti / MaxVInAV))
+                    SincMtx(j, k) = Math.Sin(Ti) / (MaxVInAV * Math.Tan(Ti / MaxVInAV))
                 Next k
             Next j
 
             Ndel = DL * (Mcon + 1) + 1
             ReDim Coef(Ndel + 1)
-            ReDim CalcPad(DL)
+            ReDim ConvTerm(DL)
 
             kw = 1
             For i = 1 To DL
                 For km = 1 To Mcon
                     kw = kw + 1
-                    '& Start of the convolution: multiply and sum the coefficents
+                    ' Start of the convolution: multiply and sum the coefficents
                     Sum = 0
                     For j1 = 1 To (DL - 1)
                         h = j1 - i + 1 + DL
@@ -708,41 +694,39 @@ Line200:
                         If (0 - j1) - i >= (0 - (DL - 1)) Then GoTo Line700
                         m1 = m1 + (2 * DL)
 Line700:
-1440:                   If m1 > MaxVInAV Then m1 = m1 - MaxVInAV
-1460:                   CalcPad(j1) = Flret(1 + j1) * (MtxCoc(h, km) - MtxCoc(m1, km))
-                        Sum = Sum + CalcPad(j1)
+                        If m1 > MaxVInAV Then m1 = m1 - MaxVInAV
+                        ConvTerm(j1) = RMSExt(1 + j1) * (SincMtx(h, km) - SincMtx(m1, km))
+                        Sum = Sum + ConvTerm(j1)
                     Next j1
                     Coef(kw) = Sum
                 Next km
                 kw = kw + 1
-                Coef(kw) = Flret(i + 1)
+                Coef(kw) = RMSExt(i + 1)
             Next i
 
             'Add the linear trend and the first RMS value back
-            DR = -StrtDep / (Ndel - 1)
+            DR = -RMSRise / (Ndel - 1)
             Sm = -DR
-            ReDim AvgPad(Ndel + 1)
+            ReDim GainFunc(Ndel + 1)
             For k = 1 To Ndel
                 Sm = Sm + DR
-                AvgPad(k) = Coef(k) - Sm
-                AvgPad(k) = RMS(1) + AvgPad(k)
+                GainFunc(k) = Coef(k) - Sm
+                GainFunc(k) = RMS(1) + GainFunc(k)
                 ' The removed trend and RMS(1) are added back, then the value is negated so that
                 ' quiet windows get the largest gain.
-                AvgPad(k) = -AvgPad(k)
+                GainFunc(k) = -GainFunc(k)
             Next k
 
             ' The curve is shifted so its first value is 1 before it is scaled by its maximum.
-            Sn = -AvgPad(1) + 1
+            Sn = -GainFunc(1) + 1
             For k = 1 To Ndel
-                AvgPad(k) = Sn + AvgPad(k)
+                GainFunc(k) = Sn + GainFunc(k)
             Next k
 
-            MaxVInAV = MaxValue(AvgPad, Ndel)
+            MaxVInAV = MaxValue(GainFunc, Ndel)
             For k = 1 To Ndel
-                AvgPad(k) = AvgPad(k) / MaxVInAV
+                GainFunc(k) = GainFunc(k) / MaxVInAV
             Next k
-
-            MinVInAV = MinValue(AvgPad, Ndel)
 
             ReDim AmpAGC(NumPts + 1)
             ReDim AGC.Func(NumPts + 1)
@@ -751,15 +735,15 @@ Line700:
             Next j
 
             For j = 1 To (StrtPt - 1)
-                AmpAGC(j) = AvgPad(j) * Amp(j)
-                AGC.Func(j) = AvgPad(j)
+                AmpAGC(j) = GainFunc(j) * Amp(j)
+                AGC.Func(j) = GainFunc(j)
             Next j
 
             Cnt = 0
             For j = StrtPt To NumPtsArray
                 Cnt = Cnt + 1
-                AmpAGC(j) = AvgPad(Cnt) * Amp(j)
-                AGC.Func(j) = AvgPad(Cnt)
+                AmpAGC(j) = GainFunc(Cnt) * Amp(j)
+                AGC.Func(j) = GainFunc(Cnt)
             Next j
 
         Catch ex As Exception
