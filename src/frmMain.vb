@@ -574,8 +574,7 @@ Public Class frmMain
 	''' <summary>
 	''' The file holds Units, then the layer count N, then N - 1 lines of Thk, Vel, Den, Lith. A
 	''' last line of Vel, Den, Lith follows for the half-space, which has no thickness. On any
-	''' failure the error is shown and ChkErr is set to 1; the caller must reset it. nLayers and
-	''' Nlayers are one variable, since VB names ignore case.
+	''' failure the error is shown and ChkErr is set to 1; the caller must reset it.
 	''' </summary>
 	Private Sub Read1DModelFile(ByRef CurrentFileName As String)
 
@@ -610,11 +609,11 @@ Public Class frmMain
 				Input(FileNumber, Layer(K).Lith)
 			Next K
 
-			' --- data line for half-space, read variables to layer(Nlayers)
-			ReDim Preserve Layer(Nlayers)
-			Input(FileNumber, Layer(Nlayers).Vel)
-			Input(FileNumber, Layer(Nlayers).Den)
-			Input(FileNumber, Layer(Nlayers).Lith)
+			' --- data line for half-space, read variables to layer(nLayers)
+			ReDim Preserve Layer(nLayers)
+			Input(FileNumber, Layer(nLayers).Vel)
+			Input(FileNumber, Layer(nLayers).Den)
+			Input(FileNumber, Layer(nLayers).Lith)
 
 			FileClose(FileNumber)		' -- Close file
 
@@ -794,16 +793,16 @@ Public Class frmMain
 
 			' -- "Header" data lines, write to the file
 			WriteLine(FileNumber, [Units])			 '1
-			WriteLine(FileNumber, Nlayers)			 '2
+			WriteLine(FileNumber, nLayers)			 '2
 
 			' -- "Body" data lines, write to the file
-			Nfaces = Nlayers - 1
-			For K = 1 To Nlayers - 1
+			nFaces = nLayers - 1
+			For K = 1 To nLayers - 1
 				WriteLine(FileNumber, Layer(K).Thk, Layer(K).Vel, Layer(K).Den, Layer(K).Lith)
 			Next K
 
 			' -- data line for half-space.
-			WriteLine(FileNumber, Layer(Nlayers).Vel, Layer(Nlayers).Den, Layer(Nlayers).Lith)
+			WriteLine(FileNumber, Layer(nLayers).Vel, Layer(nLayers).Den, Layer(nLayers).Lith)
 
 			FileClose(FileNumber)
 
