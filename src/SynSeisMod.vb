@@ -480,13 +480,12 @@ Line10:
         Layer(1).Z = Layer(1).Vel * Layer(1).Den
 
         ' -- All other interfaces
-        For K = 2 To Nlayers
+        For K = 2 To nLayers
             Layer(K).Dep = Layer(K - 1).Dep + Layer(K).Thk
             Layer(K).Z = Layer(K).Vel * Layer(K).Den
         Next K
 
-        ' All four are Single; VB applies the As clause to every name in the list.
-        Dim Sum1, Sum2, TT, Temp As Single
+        Dim Sum1, Sum2, TT As Single
         Sum1 = 0.0
         Sum2 = 0.0
         TT = 0.0
@@ -511,8 +510,7 @@ Line10:
             ' example, v 2000 for 100 and v 3000 for 200 gives (4e8 + 1.8e9) / 300 ≈ 7.33e6,
             ' and Vrms ≈ 2708.
             Sum2 = Sum2 + Layer(K).Vel * Layer(K).Vel * Layer(K).IntvTT
-            Temp = Sum2 / TT
-            Layer(K).Vrms = Math.Sqrt(Temp)				' -- Rms velocity
+            Layer(K).Vrms = Math.Sqrt(Sum2 / TT)				' -- Rms velocity
         Next K
     End Sub
     Sub AGC_Function(ByRef AmpAGC() As Single, ByRef Amp() As Single)
@@ -788,8 +786,7 @@ Line700:
             FileClose(FN)
         Catch errdata
             ' On failure, Wavelet.NumPts and Amp may already hold partial data from the file.
-            Dim FnClose() As Integer = {FN}
-            FileClose(FnClose)
+            FileClose(FN)
             ChkErr = 1
             MessageBox.Show("Read file operation failed " & vbCrLf & errdata.Message, "File Error", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             Exit Sub
@@ -857,7 +854,7 @@ Line700:
         Dim j, i, m, NumPts, nSeg As Integer
         Dim StrtTime, SampIntv As Single
         Dim dgdt As Single
-        Dim Resp(), TT(), gm() As Single
+        Dim Resp(), SegStrt(), SegEnd() As Single
         Dim tm(), tn(), pm() As Integer
 
         Try
@@ -874,14 +871,14 @@ Line700:
             ReDim tm(nSeg + 1)
             ReDim tn(nSeg + 1)
             ReDim pm(nSeg + 1)
-            ReDim TT(nSeg + 1)
-            ReDim gm(nSeg + 1)
+            ReDim SegStrt(nSeg + 1)
+            ReDim SegEnd(nSeg + 1)
 
             For j = 1 To nSeg
-                TT(j) = SGC.StrtTime(j)
-                gm(j) = SGC.EndTime(j)
-                tm(j) = (TT(j) - StrtTime) / SampIntv + 1
-                tn(j) = (gm(j) - StrtTime) / SampIntv + 1
+                SegStrt(j) = SGC.StrtTime(j)
+                SegEnd(j) = SGC.EndTime(j)
+                tm(j) = (SegStrt(j) - StrtTime) / SampIntv + 1
+                tn(j) = (SegEnd(j) - StrtTime) / SampIntv + 1
                 pm(j) = tn(j) - tm(j)
                 Resp(tm(j)) = SGC.StrtGain(j)
                 Resp(tn(j)) = SGC.EndGain(j)
