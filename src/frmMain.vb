@@ -152,7 +152,7 @@ Public Class frmMain
 			StatusBar.Text = "Open an external file containing one-dimensional model data"
 
 			With OpenFileDialog
-				.DefaultExt = "SIP"
+				.DefaultExt = "1dm"
 				.Filter = "1-D Model Files (*.1dm)|*.1dm|All Files (*.*)|*.*"
 				.FilterIndex = 1
 			End With
@@ -206,7 +206,7 @@ Public Class frmMain
 			StatusBar.Text = "Open an external file containing two-dimensional model data"
 
 			With OpenFileDialog
-				.DefaultExt = "SIP"
+				.DefaultExt = "2dm"
 				.Filter = "2-D Model Files (*.2dm)|*.2dm|All Files (*.*)|*.*"
 				.FilterIndex = 1
 			End With
@@ -551,9 +551,7 @@ Public Class frmMain
 
 	Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
-		' True becomes -1 in a Short, and any nonzero converts back to True, so the round trip
-		' keeps the flag.
-		Dim nCancel As Short = e.Cancel
+		Dim nCancel As Boolean = e.Cancel
 		Dim Response As MsgBoxResult
 		Response = MsgBox("Do you want to quit the program?", _
 			 MsgBoxStyle.YesNo + MsgBoxStyle.Question, "End Program")
@@ -861,11 +859,7 @@ Public Class frmMain
 			NLyrs = Sec.Faces
 			For K = 1 To NLyrs
 				For D = 1 To NDist
-					If D < NDist Then
-						Write(FileNumber, Sec.Dep(K, D))
-					Else
-						Write(FileNumber, Sec.Dep(K, D))
-					End If
+					Write(FileNumber, Sec.Dep(K, D))
 				Next D
 			Next K
 
