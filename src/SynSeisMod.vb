@@ -332,7 +332,6 @@ Stage3:
         If Math.Abs(Min) > Max Then MaxAbs = Math.Abs(Min)
 
         DeltaX = 0        'Adjust center point off 
-        HfPicY = PicHeight / 2
         Intv = PicWidth / Pts
         DeltaY = PicHeight / 2
         xi = 0
@@ -413,7 +412,7 @@ Stage3:
     Sub ComputeRickerWavelet(ByRef N1 As Short)
         Dim Beta, half_N1, factor As Single
         Dim i As Integer
-        Dim j, Exp As Single
+        Dim j, ExpArg As Single
 
         ReDim Wavelet.Amp(N1 + 1)
 
@@ -423,12 +422,12 @@ Stage3:
         half_N1 = 0.5 * (N1 + 1)
         For i = 1 To N1
             j = i - half_N1
-            Exp = Beta * j * Beta * j
+            ExpArg = Beta * j * Beta * j
             ' exp(-9.8) is about 5.5e-5, so those samples keep the zero from ReDim. With Beta =
             ' PIE / 20 the pulse stays within about 20 points of the centre, whatever N1 is.
-            If Exp > 9.8 Then GoTo Line10
-            factor = 1 - 2 * Exp
-            Wavelet.Amp(i) = factor * Math.Exp(Exp * (-1)) * 100
+            If ExpArg > 9.8 Then GoTo Line10
+            factor = 1 - 2 * ExpArg
+            Wavelet.Amp(i) = factor * Math.Exp(ExpArg * (-1)) * 100
 Line10:
         Next i
         Wavelet.Amp(1) = 0
