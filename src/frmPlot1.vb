@@ -115,7 +115,6 @@ Partial Class frmPlot1
 	Private Sub DrawDepthAxis()
 		Dim i As Integer
 		Dim depth As Single
-		Dim TicLen As Single = 6
 		Dim AxisPen As New Pen(System.Drawing.Color.Black, 1)
 		Dim DepthFont, AxisFont As Font
 
@@ -231,7 +230,6 @@ Partial Class frmPlot1
 	End Sub
 
 	Private Sub DrawDensityAxis()
-		Dim TicLen As Single = 6
 		Dim AxisPen As New Pen(System.Drawing.Color.Green, 1)
 		Dim DenFont, AxisFont As Font
 
@@ -296,7 +294,6 @@ Partial Class frmPlot1
 	Private Sub DrawVelocityAxis()
 		Dim i As Integer
 		Dim MaxV As Single
-		Dim TicLen As Single = 6
 		Dim AxisPen As New Pen(System.Drawing.Color.Red, 1)
 		Dim VelFont, AxisFont As Font
 		MaxVel = 0
