@@ -54,7 +54,7 @@ Public Class frmModel2D
         Dim px As Single, py As Single
         Dim txtHt As Single, txtPx As Integer, txtPy As Integer
 
-        scaleTickLen = 6
+        scaleTickLen = TicLen
         pe = New Pen(Color.Black, 1)
         refG = Me.CreateGraphics
 
@@ -137,7 +137,7 @@ Public Class frmModel2D
     Private Sub DrawDistanceAxis()
         'This sub draws a horizontal axis for distance along the bottom of the geosection diagram.
 
-        Dim scaleTickLen As Integer = 6
+        Dim scaleTickLen As Integer = TicLen
         Dim numTicks As Integer = 10
         Dim pe As New Pen(Color.Black, 1)
         Dim br As New SolidBrush(Color.Black) 'the brush for all labels

@@ -46,7 +46,7 @@ Public Class frmPGC
         Dim xPos As Single
         Dim LabelText As String
 
-        TicLength = 6
+        TicLength = TicLen
         GraphObj = Me.CreateGraphics
         ' This is the left edge of the picture box's client area in form coordinates, past the
         ' border. For example, Width 405 with ClientSize 401 gives Left + 2.
