@@ -231,7 +231,7 @@ Partial Class frmPlot1
 
 	Private Sub DrawDensityAxis()
 		Dim AxisPen As New Pen(System.Drawing.Color.Green, 1)
-		Dim DenFont, AxisFont As Font
+		Dim DenFont As Font
 
 		Dim i As Integer
 		Dim x, y0 As Single
@@ -248,7 +248,6 @@ Partial Class frmPlot1
 		Dim str_size As SizeF
 
 		DenFont = New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
-		AxisFont = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
 
 		'Get the density range of the model
 		MaxDen = 0
@@ -287,7 +286,6 @@ Partial Class frmPlot1
 		Next
 		g.Dispose()
 		DenFont.Dispose()
-		AxisFont.Dispose()
 		AxisPen.Dispose()
 	End Sub
 
@@ -295,7 +293,7 @@ Partial Class frmPlot1
 		Dim i As Integer
 		Dim MaxV As Single
 		Dim AxisPen As New Pen(System.Drawing.Color.Red, 1)
-		Dim VelFont, AxisFont As Font
+		Dim VelFont As Font
 		MaxVel = 0
 		MinVel = 0
 		For i = 1 To nLayers
@@ -310,7 +308,6 @@ Partial Class frmPlot1
 		If (MaxV <= MaxVel) Then MaxV = MaxV + 500
 		MaxVel = MaxV
 		VelFont = New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
-		AxisFont = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
 		'draw the axis
 		Dim x, y0, AxisWidth, VelStep, TickStep, Vel, TickLoc As Single
 		Dim i_ticks As Integer
@@ -343,7 +340,6 @@ Partial Class frmPlot1
 		Next
 		g.Dispose()
 		VelFont.Dispose()
-		AxisFont.Dispose()
 		AxisPen.Dispose()
 	End Sub
 
@@ -365,10 +361,9 @@ Partial Class frmPlot1
 		Dim ValStep As Single
 		Dim str_size As SizeF
 		Dim AxisPen As New Pen(System.Drawing.Color.Black, 1)
-		Dim ValFont, AxisFont As Font
+		Dim ValFont As Font
 
 		ValFont = New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
-		AxisFont = New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
 
 		' The coefficient axis is fixed and symmetric at -1 to +1. PlotReflCoefficient scales
 		' against ScaleEnd.
@@ -399,7 +394,6 @@ Partial Class frmPlot1
 		Next
 		g.Dispose()
 		ValFont.Dispose()
-		AxisFont.Dispose()
 		AxisPen.Dispose()
 	End Sub
 
