@@ -166,7 +166,7 @@ Partial Class frmPlot1
 			g.DrawString(DepthString, DepthFont, New SolidBrush(System.Drawing.Color.Black), String_x, String_y)
 		Next
 
-		Dim DepthAxisLabelHeight As Integer
+		Dim DepthStringWidth As Integer
 
 		If (Units = "E") Then
 			DepthAxisLabel = "Depth (ft)"
@@ -176,11 +176,11 @@ Partial Class frmPlot1
 
 		' Uses the width of the last tick label, the deepest value, to place the axis title clear
 		' of the tick labels.
-		DepthAxisLabelHeight = CInt(Size.Width)
+		DepthStringWidth = CInt(Size.Width)
 		Size = g.MeasureString(DepthAxisLabel, AxisFont)
 		StringPixelWidth = Size.Width
 		StringPixelHeight = Size.Height
-		String_x = CInt(LabelLeft - TicLen - DepthAxisLabelHeight - (1.5 * StringPixelHeight))
+		String_x = CInt(LabelLeft - TicLen - DepthStringWidth - (1.5 * StringPixelHeight))
 		' Rotated by 270 degrees, the text runs upward from its origin, so the origin is set half
 		' the text width below the centre.
 		String_y = CInt(picVelDen.Top + ((picVelDen.Height + StringPixelWidth) / 2))
@@ -210,11 +210,11 @@ Partial Class frmPlot1
 			g.DrawString(DepthString, DepthFont, New SolidBrush(System.Drawing.Color.Black), String_x, String_y)
 		Next
 
-		DepthAxisLabelHeight = CInt(Size.Width)
+		DepthStringWidth = CInt(Size.Width)
 		Size = g.MeasureString(DepthAxisLabel, AxisFont)
 		StringPixelWidth = Size.Width
 		StringPixelHeight = Size.Height
-		String_x = CInt(picR.Left + picR.Width + TicLen + DepthAxisLabelHeight + (1.5 * StringPixelHeight))
+		String_x = CInt(picR.Left + picR.Width + TicLen + DepthStringWidth + (1.5 * StringPixelHeight))
 		' Rotated by 90 degrees, the text runs downward, so the origin is set half the text width
 		' above the centre.
 		String_y = CInt(picR.Top + ((picR.Height - StringPixelWidth) / 2))
