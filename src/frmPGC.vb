@@ -32,7 +32,7 @@ Public Class frmPGC
 
         Dim AxisPen As New Pen(Color.Black, 1)
         Dim TextBrush As New SolidBrush(Color.Black)
-        Dim TodayFont As New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
+        Dim TickFont As New Font("Microsoft Sans Serif", 8, FontStyle.Bold)
         Dim LabelFont As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
         Dim TicLength As Short
         Dim TickVal, tickInterval As Single
@@ -71,10 +71,10 @@ Public Class frmPGC
             GraphObj.DrawLine(AxisPen, xPos, bottomTic, xPos, topTic)
 
             'Draw Tick label:
-            StringSize = GraphObj.MeasureString(TimeText, TodayFont)
+            StringSize = GraphObj.MeasureString(TimeText, TickFont)
             TextLeft = xPos - StringSize.Width / 2
             TextTop = bottomTic + TicLength + StringSize.Height * 0.25F
-            GraphObj.DrawString(TimeText, TodayFont, TextBrush, TextLeft, TextTop)
+            GraphObj.DrawString(TimeText, TickFont, TextBrush, TextLeft, TextTop)
 
 
         Next
@@ -89,7 +89,7 @@ Public Class frmPGC
         AxisPen.Dispose()
         TextBrush.Dispose()
         GraphObj.Dispose()
-        TodayFont.Dispose()
+        TickFont.Dispose()
         LabelFont.Dispose()
 
     End Sub
