@@ -97,7 +97,7 @@ Public Class frmPGC
     Private Sub DrawPGCfunction()
 
         Dim i As Integer
-        Dim maxVal, minVal, TickSpacing, xPos, yPos, oldXpos, oldYpos As Single
+        Dim maxVal, minVal, SampleSpacing, xPos, yPos, oldXpos, oldYpos As Single
         Dim GraphObj As Graphics
         Dim CurvePen As New Pen(Color.Red, 2)
 
@@ -117,7 +117,7 @@ Public Class frmPGC
         ' A constant function has no range to scale, so it is drawn along the bottom edge.
         If maxVal = minVal Then maxVal = minVal + 1
 
-        TickSpacing = picPGC.ClientSize.Width / PGC.nValues
+        SampleSpacing = picPGC.ClientSize.Width / PGC.nValues
         oldXpos = 0
         ' The minVal maps to the bottom edge and maxVal to the top. The first segment starts at x
         ' = 0 from Func(1).
@@ -125,8 +125,8 @@ Public Class frmPGC
 
         For i = 1 To PGC.nValues
 
-            ' Sample i ends at i * TickSpacing, so sample nValues lands on the right edge.
-            xPos = i * TickSpacing
+            ' Sample i ends at i * SampleSpacing, so sample nValues lands on the right edge.
+            xPos = i * SampleSpacing
             yPos = picPGC.ClientSize.Height - picPGC.ClientSize.Height * (PGC.Func(i) - minVal) / (maxVal - minVal)
 
             GraphObj.DrawLine(CurvePen, oldXpos, oldYpos, xPos, yPos)
