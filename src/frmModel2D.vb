@@ -52,28 +52,28 @@ Public Class frmModel2D
         Dim tickText As String, tickInterval As Single, tickSpacing As Single, tickValue As Single, tickTextWidth As Integer
         Dim i As Integer, scaleMax As Single
         Dim px As Single, py As Single
-        Dim txtHt As Single, txtPx As Integer, txtPy As Integer
+        Dim scaleHt As Single, txtPx As Integer, txtPy As Integer
 
         scaleTickLen = TicLen
         pe = New Pen(Color.Black, 1)
         refG = Me.CreateGraphics
 
         'Place a vertical line with ticks down both sides of the sketch
-        txtHt = (picGeoSec.ClientRectangle.Height - (picGeoSec.Height * 0.05!))
+        scaleHt = (picGeoSec.ClientRectangle.Height - (picGeoSec.Height * 0.05!))
         x = picGeoSec.Left - scaleTickLen / 2
-        ' This equals the client top plus 5% of the control height, so with txtHt the scale spans
+        ' This equals the client top plus 5% of the control height, so with scaleHt the scale spans
         ' the same band that DrawGeoSection maps depths 0 to Tdepth onto.
-        y = picGeoSec.Top + picGeoSec.Height - ((picGeoSec.Height - picGeoSec.ClientRectangle.Height) / 2) - txtHt
-        refG.DrawLine(pe, x, y, x, y + txtHt) 'draw the vertical line portion of the left scale
+        y = picGeoSec.Top + picGeoSec.Height - ((picGeoSec.Height - picGeoSec.ClientRectangle.Height) / 2) - scaleHt
+        refG.DrawLine(pe, x, y, x, y + scaleHt) 'draw the vertical line portion of the left scale
         px = picGeoSec.Left + picGeoSec.Width + scaleTickLen / 2
-        refG.DrawLine(pe, px, y, px, y + txtHt) 'draw the vertical line portion of the right scale
+        refG.DrawLine(pe, px, y, px, y + scaleHt) 'draw the vertical line portion of the right scale
         'add ticks
         ' The scale spans 0 to Tdepth, the range DrawGeoSection maps onto the picture, in ten
         ' equal intervals: Tdepth 1000 is labelled 0, 100 and so on down to 1000.
         scaleMax = Sec.Tdepth
         tickInterval = 10
         tickValue = scaleMax / tickInterval
-        tickSpacing = txtHt / tickInterval
+        tickSpacing = scaleHt / tickInterval
 
         For i = 0 To tickInterval
             tickText = (i * tickValue).ToString("####0")
