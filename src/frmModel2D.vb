@@ -49,7 +49,7 @@ Public Class frmModel2D
         Dim fLabel As System.Drawing.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.0!, System.Drawing.FontStyle.Bold) 'font to use in labeling the axis
         Dim refG As System.Drawing.Graphics
         Dim labelText As String, labelTextsize As SizeF
-        Dim tickText As String, tickInterval As Single, tickSpacing As Single, tickValue As Single, tickTextWidth As Integer
+        Dim tickText As String, numTicks As Single, tickSpacing As Single, tickValue As Single, tickTextWidth As Integer
         Dim i As Integer, scaleMax As Single
         Dim px As Single, py As Single
         Dim scaleHt As Single, txtPx As Integer, txtPy As Integer
@@ -71,11 +71,11 @@ Public Class frmModel2D
         ' The scale spans 0 to Tdepth, the range DrawGeoSection maps onto the picture, in ten
         ' equal intervals: Tdepth 1000 is labelled 0, 100 and so on down to 1000.
         scaleMax = Sec.Tdepth
-        tickInterval = 10
-        tickValue = scaleMax / tickInterval
-        tickSpacing = scaleHt / tickInterval
+        numTicks = 10
+        tickValue = scaleMax / numTicks
+        tickSpacing = scaleHt / numTicks
 
-        For i = 0 To tickInterval
+        For i = 0 To numTicks
             tickText = (i * tickValue).ToString("####0")
             'Left side ticks first
             px = x
