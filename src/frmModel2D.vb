@@ -298,8 +298,7 @@ Public Class frmModel2D
         If PltWindow.Image IsNot Nothing Then PltWindow.Image.Dispose()
         PltWindow.Image = Picture
 
-        Dim TempG As Graphics = Graphics.FromImage(Picture)
-        Return TempG
+        Return Graphics.FromImage(Picture)
     End Function
 
 End Class

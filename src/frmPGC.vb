@@ -148,7 +148,6 @@ Public Class frmPGC
     ''' </summary>
     Private Function GetGraphicsObject() As Graphics
 
-        Dim GraphObject As Graphics
         Dim plotImage As Bitmap
 
         'Set width and height of plot to be that of container picBox
@@ -159,9 +158,7 @@ Public Class frmPGC
         picPGC.Image = plotImage
 
         'Get handle to image
-        GraphObject = Graphics.FromImage(plotImage)
-
-        Return GraphObject
+        Return Graphics.FromImage(plotImage)
 
     End Function
 

@@ -403,12 +403,10 @@ Partial Class frmPlot1
 	''' through one call. The caller disposes the returned Graphics.
 	''' </summary>
 	Private Function GetGraphicsObject(ByVal PltWindow As PictureBox) As Graphics
-		Dim g As Graphics
 		Dim b As New Bitmap(PltWindow.Width, PltWindow.Height)
 		If PltWindow.Image IsNot Nothing Then PltWindow.Image.Dispose()
 		PltWindow.Image = b
-		g = Graphics.FromImage(b)
-		Return g
+		Return Graphics.FromImage(b)
 	End Function
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
