@@ -125,7 +125,7 @@ Public Class frmInput2D
 
     Private Sub cmdAccept_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAccept.Click
         Dim i, j As Integer     'Counters
-        Dim Vavg, Tsum As Single  'Temp averaging, Vrms varibles
+        Dim DepSum, Tsum As Single  'Running depth and v^2 * t sums
         Dim k As Single
 
         Try
@@ -320,7 +320,7 @@ Public Class frmInput2D
 
             For j = 1 To ND
                 ' Running sums restart for each distance column.
-                Vavg = 0
+                DepSum = 0
                 Tsum = 0
                 k = 0
                 For i = 1 To NF
@@ -330,10 +330,10 @@ Public Class frmInput2D
                     k = k + Sec.IntvTT(i, j)
                     Sec.RT1way(i, j) = k
                     Sec.RT2way(i, j) = Sec.RT1way(i, j) * 2
-                    Vavg = Vavg + Sec.Thk(i, j)
+                    DepSum = DepSum + Sec.Thk(i, j)
                     ' Average velocity is the depth over the one-way time. 100 at 2000 and 300
                     ' at 3000 give 400 / 150 ms, about 2667.
-                    Sec.AveV(i, j) = Vavg / k * 1000
+                    Sec.AveV(i, j) = DepSum / k * 1000
                     Tsum = Tsum + Sec.Vel(i) * Sec.Vel(i) * Sec.IntvTT(i, j)
                     ' RMS velocity is sqrt(sum of v^2 * t / sum of t) over the layers so far.
                     ' Velocities 2000 and 3000, each with t = 100, give sqrt(1.3e9 / 200), about
