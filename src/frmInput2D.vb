@@ -126,7 +126,7 @@ Public Class frmInput2D
     Private Sub cmdAccept_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAccept.Click
         Dim i, j As Integer     'Counters
         Dim DepSum, V2TSum As Single  'Running depth and v^2 * t sums
-        Dim k As Single
+        Dim TTSum As Single
 
         Try
 
@@ -322,23 +322,23 @@ Public Class frmInput2D
                 ' Running sums restart for each distance column.
                 DepSum = 0
                 V2TSum = 0
-                k = 0
+                TTSum = 0
                 For i = 1 To NF
                     ' Interval time for the layer above interface i, scaled by 1000. A thickness
                     ' of 500 at velocity 2500 gives 500 / 2500 * 1000 = 200.
                     Sec.IntvTT(i, j) = Sec.Thk(i, j) / Sec.Vel(i) * 1000
-                    k = k + Sec.IntvTT(i, j)
-                    Sec.RT1way(i, j) = k
+                    TTSum = TTSum + Sec.IntvTT(i, j)
+                    Sec.RT1way(i, j) = TTSum
                     Sec.RT2way(i, j) = Sec.RT1way(i, j) * 2
                     DepSum = DepSum + Sec.Thk(i, j)
                     ' Average velocity is the depth over the one-way time. 100 at 2000 and 300
                     ' at 3000 give 400 / 150 ms, about 2667.
-                    Sec.AveV(i, j) = DepSum / k * 1000
+                    Sec.AveV(i, j) = DepSum / TTSum * 1000
                     V2TSum = V2TSum + Sec.Vel(i) * Sec.Vel(i) * Sec.IntvTT(i, j)
                     ' RMS velocity is sqrt(sum of v^2 * t / sum of t) over the layers so far.
                     ' Velocities 2000 and 3000, each with t = 100, give sqrt(1.3e9 / 200), about
                     ' 2549.5.
-                    Sec.Vrms(i, j) = Math.Sqrt(V2TSum / k)
+                    Sec.Vrms(i, j) = Math.Sqrt(V2TSum / TTSum)
                 Next
             Next
 
