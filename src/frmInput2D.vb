@@ -231,7 +231,7 @@ Public Class frmInput2D
                             Case 1
                                 Sec.Den(i + 1) = CSng(.Cells(i, j).Text)
                             Case 2
-                                Sec.Lith(i + 1) = CStr(.Cells(i, j).Text)
+                                Sec.Lith(i + 1) = .Cells(i, j).Text
                         End Select
 
                     Next
