@@ -13,7 +13,6 @@ Public Class frmInput2D
 
         If PrevData Then
             NL = Sec.Layers
-            NF = NL - 1
             NF = Sec.Faces
             ND = Sec.DistPts
             ' Setting these texts fires the TextChanged handlers, which resize the grids and write

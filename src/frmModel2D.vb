@@ -160,7 +160,6 @@ Public Class frmModel2D
         refG.DrawLine(pe, x, y, x + w, y) 'draws the horizontal portion of the scale
 
         'Add ticks
-        numTicks = 10
         ' Ten equal intervals give 11 ticks. For example, Tdist 5000 is labelled 0.0, 500.0 and so
         ' on up to 5000.0.
         tickInterval = Sec.Tdist / numTicks
