@@ -10,7 +10,7 @@ Partial Class frmPlot1
 
     End Sub
 
-    Private MaxDepth, MinDepth As Single
+    Private MaxDepth As Single
     Private MaxDen As Single
     Private MinDen As Single
     Private MaxVel, MinVel As Single
