@@ -41,7 +41,7 @@ Public Class frmPGC
         Dim XOffset, TickSpacing As Single
         Dim StringSize As SizeF
         Dim TextLeft, TextTop As Integer
-        Dim topTic, bottomTic As Single
+        Dim endTic, bottomTic As Single
         Dim nTicks, TickNum As Integer
         Dim xPos As Single
         Dim LabelText As String
@@ -67,8 +67,8 @@ Public Class frmPGC
             TickVal = PGC.StrtTime + TickNum * tickInterval
             TimeText = TickVal.ToString("#####0.0")
             xPos = XOffset + TickNum * TickSpacing
-            topTic = bottomTic + TicLength
-            GraphObj.DrawLine(AxisPen, xPos, bottomTic, xPos, topTic)
+            endTic = bottomTic + TicLength
+            GraphObj.DrawLine(AxisPen, xPos, bottomTic, xPos, endTic)
 
             'Draw Tick label:
             StringSize = GraphObj.MeasureString(TimeText, TickFont)
