@@ -317,8 +317,8 @@ Public Class frmSection
         ' TraceInterval is horizontal distance between traces placing next trace at a tickmark.
         ' Half of this is added in determing s_X.
 
-        Dim ColumnWidth, YAxisLen As Single
-        Dim TimeInterval As Single
+        Dim FullScaleAmp, YAxisLen As Single
+        Dim FullScaleDefl As Single
         Dim TraceInterval As Single
         Dim TrPen As New Pen(Color.Black, 1.0!)
         Dim TrPen2 As New Pen(Color.Black, 2.0!)
@@ -352,13 +352,13 @@ Public Class frmSection
         Next i
         ' Symmetric full scale: the larger of the peak and the magnitude of the trough.
         If MaxAmp >= Math.Abs(MinAmp) Then
-            ColumnWidth = MaxAmp
+            FullScaleAmp = MaxAmp
         ElseIf Math.Abs(MinAmp) >= MaxAmp Then
-            ColumnWidth = Math.Abs(MinAmp)
+            FullScaleAmp = Math.Abs(MinAmp)
         End If
 
-        MaxAmp = ColumnWidth
-        MinAmp = -ColumnWidth
+        MaxAmp = FullScaleAmp
+        MinAmp = -FullScaleAmp
 
         ' ==========================================================================
         '             Compute the horizontal scaling factors for the plot 
@@ -368,9 +368,8 @@ Public Class frmSection
         s_X = TraceInterval / 2
         s_Y = 0
         YAxisLen = picSynSection.ClientRectangle.Height
-        ' Despite the name, this is the horizontal deflection for a full-scale amplitude, half the
-        ' trace spacing.
-        TimeInterval = TraceInterval / 2
+        ' The horizontal deflection for a full-scale amplitude is half the trace spacing.
+        FullScaleDefl = TraceInterval / 2
 
         ' ===========================================================================
         '             Compute the vertical scaling factors for the plot 
@@ -391,12 +390,12 @@ Public Class frmSection
         ' ====================================================================================
 
         For TraceNo = 1 To nTraces
-            g_X = s_X + (TimeInterval * (Seisgram.Amp(N_start) / MaxAmp))
+            g_X = s_X + (FullScaleDefl * (Seisgram.Amp(N_start) / MaxAmp))
             g_Y = s_Y
             LineNum = 0
             For j = (N_start + 1) To N_end
                 LineNum = LineNum + 1
-                Pt_X = s_X + (TimeInterval * (Seisgram.Amp(j) / MaxAmp))
+                Pt_X = s_X + (FullScaleDefl * (Seisgram.Amp(j) / MaxAmp))
                 Pt_Y = s_Y + (LineNum * TimeInterv)
                 Gr.DrawLine(TrPen, g_X, g_Y, Pt_X, Pt_Y)
                 ' For variable area, each segment that swings right of the baseline also gets a
