@@ -321,7 +321,7 @@ Public Class frmSection
         Dim FullScaleDefl As Single
         Dim TraceInterval As Single
         Dim TrPen As New Pen(Color.Black, 1.0!)
-        Dim TrPen2 As New Pen(Color.Black, 2.0!)
+        Dim AreaPen As New Pen(Color.Black, 2.0!)
         Dim i, j, N_end, N_start, k, n1, n2 As Integer
         Dim s_X, s_Y, g_X, g_Y, Pt_X, Pt_Y As Single
         Dim TimeInterv, TraceWidth As Single
@@ -403,7 +403,7 @@ Public Class frmSection
                 ' lobes.
                 If WiggleTrace = False Then
                     If Pt_X > s_X Then   ' Fill variable area
-                        Gr.DrawLine(TrPen2, g_X, g_Y, s_X, Pt_Y)
+                        Gr.DrawLine(AreaPen, g_X, g_Y, s_X, Pt_Y)
                     End If
                 End If
                 g_X = Pt_X
@@ -417,7 +417,7 @@ Public Class frmSection
 
         Gr.Dispose()
         TrPen.Dispose()
-        TrPen2.Dispose()
+        AreaPen.Dispose()
     End Sub
     ''' <summary>
     ''' Draws a vertical time axis on the form beside DrawPic: "R" puts it to the right and "L" to
