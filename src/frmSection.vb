@@ -322,7 +322,7 @@ Public Class frmSection
         Dim TraceInterval As Single
         Dim TrPen As New Pen(Color.Black, 1.0!)
         Dim AreaPen As New Pen(Color.Black, 2.0!)
-        Dim i, j, N_end, N_start, k, n1, n2 As Integer
+        Dim i, j, N_end, N_start, k, n1, NumPts As Integer
         Dim s_X, s_Y, g_X, g_Y, Pt_X, Pt_Y As Single
         Dim TimeInterv, TraceWidth As Single
         Dim LineNum As Integer
@@ -336,13 +336,13 @@ Public Class frmSection
         ' ----------- Find maximum and minimum amplitudes -----------
         '              (autoscale based on max amplitude) 
 
-        n2 = Seisgram.NumPts
+        NumPts = Seisgram.NumPts
         ' Start values for the search. Amplitudes must lie within these bounds for the search to
         ' find the true extremes.
         MaxAmp = -1000000
         MinAmp = 10000000
 
-        For i = 1 To n2
+        For i = 1 To NumPts
             If Seisgram.Amp(i) >= MaxAmp Then
                 MaxAmp = Seisgram.Amp(i)
             End If
@@ -378,8 +378,8 @@ Public Class frmSection
         N_start = CInt(((Trace.StrtTime - Seisgram.StrtTime) / Wavelet.SampIntv) + 1)
         N_end = CInt(((Trace.EndTime - Seisgram.StrtTime) / Wavelet.SampIntv) + 1)
         ' The end is clamped to the samples that exist.
-        If N_end > n2 Then
-            N_end = n2
+        If N_end > NumPts Then
+            N_end = NumPts
         End If
 
         ' Pixels per sample step, so the last sample reaches the bottom of the client area.
@@ -1646,7 +1646,7 @@ End Sub
         Dim ColumnWidth, YAxisLen As Single
         Dim TimeInterval As Single
         Dim TrPen As New Pen(Color.Black, 0.01)
-        Dim N_start, N_end, k, i, j, LineNumber As Integer
+        Dim N_start, N_end, NumPts, i, j, LineNumber As Integer
         Dim s_X, s_Y, g_X, g_Y, Pt_X, Pt_Y As Single
         Dim TimeInterv, TraceWidth, TransX As Single
         Dim StrtTrace, PrincipalTrace, TraceNo As Integer
@@ -1665,7 +1665,7 @@ End Sub
         ' ==========================================================================
 
         ' Find the number of points for the trace array
-        k = Seisgram.NumPts
+        NumPts = Seisgram.NumPts
         ' Despite the name, TimeInterval is the horizontal spacing between traces, and TransX is
         ' the full-scale deflection.
         TimeInterval = xAxisIN / nTraces   ' Establish drawing intervals for the traces
@@ -1674,8 +1674,8 @@ End Sub
         TransX = TimeInterval / 2
         N_start = CInt(((Trace.StrtTime - Seisgram.StrtTime) / Wavelet.SampIntv) + 1)
         N_end = CInt(((Trace.EndTime - Seisgram.StrtTime) / Wavelet.SampIntv) + 1)
-        If N_end > k Then
-            N_end = k
+        If N_end > NumPts Then
+            N_end = NumPts
         End If
 
         ' ColumnWidth is reused here as inches per sample step, so the last sample meets the
