@@ -1648,16 +1648,8 @@ End Sub
         Dim TrPen As New Pen(Color.Black, 0.01)
         Dim N_start, N_end, NumPts, i, j, LineNumber As Integer
         Dim s_X, s_Y, g_X, g_Y, Pt_X, Pt_Y As Single
-        Dim TimeInterv, TraceWidth, TransX As Single
+        Dim TimeInterv, TransX As Single
         Dim StrtTrace, PrincipalTrace, TraceNo As Integer
-
-
-        ' ==========================================================================
-        '             Compute the vertical scaling factors for the plot 
-        ' ==========================================================================
-
-        ColumnWidth = Trace.RecLen
-        TraceWidth = yAxisIN / ColumnWidth
 
 
         ' ==========================================================================
