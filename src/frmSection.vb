@@ -1640,15 +1640,15 @@ End Sub
         '        Print 1D Synthetic Seismic Section - single trace
         ' ********************************************************************
 
-        ' TimeInterval is horizontal distance between traces placing next trace at a tickmark.
+        ' TraceInterval is horizontal distance between traces placing next trace at a tickmark.
         ' Half of this is added in determing g_X.
 
-        Dim ColumnWidth, YAxisLen As Single
-        Dim TimeInterval As Single
+        Dim YAxisLen As Single
+        Dim TraceInterval As Single
         Dim TrPen As New Pen(Color.Black, 0.01)
         Dim N_start, N_end, NumPts, i, j, LineNumber As Integer
         Dim s_X, s_Y, g_X, g_Y, Pt_X, Pt_Y As Single
-        Dim TimeInterv, TransX As Single
+        Dim TimeInterv, FullScaleDefl As Single
         Dim StrtTrace, PrincipalTrace, TraceNo As Integer
 
 
@@ -1658,21 +1658,18 @@ End Sub
 
         ' Find the number of points for the trace array
         NumPts = Seisgram.NumPts
-        ' Despite the name, TimeInterval is the horizontal spacing between traces, and TransX is
-        ' the full-scale deflection.
-        TimeInterval = xAxisIN / nTraces   ' Establish drawing intervals for the traces
-        g_X = PrntStrt_X + (TimeInterval / 2)
+        TraceInterval = xAxisIN / nTraces   ' Establish drawing intervals for the traces
+        g_X = PrntStrt_X + (TraceInterval / 2)
         g_Y = PrntStrt_Y
-        TransX = TimeInterval / 2
+        FullScaleDefl = TraceInterval / 2
         N_start = CInt(((Trace.StrtTime - Seisgram.StrtTime) / Wavelet.SampIntv) + 1)
         N_end = CInt(((Trace.EndTime - Seisgram.StrtTime) / Wavelet.SampIntv) + 1)
         If N_end > NumPts Then
             N_end = NumPts
         End If
 
-        ' ColumnWidth is reused here as inches per sample step, so the last sample meets the
-        ' bottom of the box.
-        ColumnWidth = yAxisIN / (N_end - N_start)
+        ' Inches per sample step, so the last sample meets the bottom of the box.
+        TimeInterv = yAxisIN / (N_end - N_start)
 
         ' ==========================================================================
         '                Draw waveform of the traces
@@ -1680,14 +1677,14 @@ End Sub
 
         For TraceNo = 1 To nTraces
             ' Find the first point of the wave form
-            s_X = g_X + (TransX * (Seisgram.Amp(N_start) / MaxAmp))
+            s_X = g_X + (FullScaleDefl * (Seisgram.Amp(N_start) / MaxAmp))
             s_Y = g_Y
             LineNumber = 0
             For j = (N_start + 1) To N_end
                 LineNumber = LineNumber + 1
                 ' Next, find the following point of the wave form
-                Pt_X = g_X + (TransX * (Seisgram.Amp(j) / MaxAmp))
-                Pt_Y = g_Y + (LineNumber * ColumnWidth)
+                Pt_X = g_X + (FullScaleDefl * (Seisgram.Amp(j) / MaxAmp))
+                Pt_Y = g_Y + (LineNumber * TimeInterv)
 
                 ' ==========================================================================
                 '                Draw wiggle trace 
@@ -1708,7 +1705,7 @@ End Sub
                 s_Y = Pt_Y
             Next j
 
-            g_X = g_X + TimeInterval
+            g_X = g_X + TraceInterval
         Next TraceNo
     End Sub
     Private Sub PrntGeoColumn(ByVal e As System.Drawing.Printing.PrintPageEventArgs)
