@@ -957,8 +957,8 @@ Public Class frmSection
         ' -------------------------------------------------------------------------------------
 
         Dim nTr, j, i As Integer
-        Dim R1, T1, R2, T2 As Single
-        Dim GL As Single
+        Dim FullScaleDefl, YAxisLen, Base_X, Strt_Y As Single
+        Dim FullScaleAmp As Single
         Dim ni, nf As Integer
         Dim TimeInterv, TraceWidth As Single
         Dim N_start, N_end As Integer
@@ -999,13 +999,13 @@ Public Class frmSection
         ' The scale is made symmetric about zero. For example, a max of 0.3 and a min of -0.5 give
         ' MaxAmp 0.5 and MinAmp -0.5.
         If MaxAmp >= Math.Abs(MinAmp) Then
-            GL = MaxAmp
+            FullScaleAmp = MaxAmp
         ElseIf Math.Abs(MinAmp) >= MaxAmp Then
-            GL = Math.Abs(MinAmp)
+            FullScaleAmp = Math.Abs(MinAmp)
         End If
 
-        MaxAmp = GL
-        MinAmp = -GL
+        MaxAmp = FullScaleAmp
+        MinAmp = -FullScaleAmp
 
         ' ==========================================================================
         '             Compute the horizontal scaling factors for the plot 
@@ -1014,8 +1014,8 @@ Public Class frmSection
         TraceWidth = (DrawPic.ClientSize.Width / nTraces)
         ' A full-scale sample deflects half a trace width, so the largest peaks just reach the
         ' neighbouring trace's baseline.
-        R1 = TraceWidth / 2
-        T1 = DrawPic.ClientSize.Height
+        FullScaleDefl = TraceWidth / 2
+        YAxisLen = DrawPic.ClientSize.Height
 
         ' ===========================================================================
         '             Compute the vertical scaling factors for the plot 
@@ -1028,32 +1028,32 @@ Public Class frmSection
         End If
 
         ' Pixels per sample step, so that sample N_end lands on the bottom edge.
-        TimeInterv = T1 / (N_end - N_start)
-        R2 = TraceWidth / 2
-        T2 = 0
+        TimeInterv = YAxisLen / (N_end - N_start)
+        Base_X = TraceWidth / 2
+        Strt_Y = 0
 
         ' ====================================================================================
         '            Draw traces 
         ' ====================================================================================
 
         For j = 1 To nTr   ' Do this for each trace along the seismic section
-            g_X = R2 + (R1 * (SynTraces(N_start, j) / MaxAmp))
-            g_Y = T2
+            g_X = Base_X + (FullScaleDefl * (SynTraces(N_start, j) / MaxAmp))
+            g_Y = Strt_Y
             LineNumber = 0
             For i = (N_start + 1) To N_end
                 LineNumber = LineNumber + 1
-                s_X = R2 + (R1 * (SynTraces(i, j) / MaxAmp))
-                s_Y = T2 + (LineNumber * TimeInterv)
+                s_X = Base_X + (FullScaleDefl * (SynTraces(i, j) / MaxAmp))
+                s_Y = Strt_Y + (LineNumber * TimeInterv)
                 Gr.DrawLine(TrPen, g_X, g_Y, s_X, s_Y)
                 If WiggleTrace = False Then   ' Make variable area traces
-                    If s_X > R2 Then   ' Fill variable area
-                        Gr.DrawLine(AreaPen, g_X, g_Y, R2, s_Y)
+                    If s_X > Base_X Then   ' Fill variable area
+                        Gr.DrawLine(AreaPen, g_X, g_Y, Base_X, s_Y)
                     End If
                 End If
                 g_X = s_X
                 g_Y = s_Y
             Next i
-            R2 = R2 + TraceWidth
+            Base_X = Base_X + TraceWidth
         Next j  ' Ends j loop after each trace is drawn
 
 
