@@ -1099,11 +1099,10 @@ Public Class frmSection
         Dim i As Integer
         Dim Xi, Xi_X, Xi_Y As Single
         Dim Gr As System.Drawing.Graphics
-        ' TickHt is used as the number of distance intervals, giving 11 labelled ticks. The tick
-        ' length itself is FontHeight.
-        Dim TickHt As Integer = 10
+        ' Ten distance intervals give 11 labelled ticks.
+        Dim Nints As Integer = 10
         Dim TrPen As New Pen(Color.Black, 1.0!)
-        Dim FontHeight As Short = 6
+        Dim TickHt As Short = 6
         Dim sizeString As SizeF
         Dim offsetX, offsetY As Single
         Dim fntDistNumbers As New Font("Microsoft Sans Serif", 8.0!, FontStyle.Bold)
@@ -1114,22 +1113,22 @@ Public Class frmSection
 
         Gr = Me.CreateGraphics
         Xi_X = picSynSection.Left + ((picSynSection.Width - picSynSection.ClientSize.Width) / 2)
-        Xi_Y = picSynSection.Top + picSynSection.Height + (FontHeight / 2)
+        Xi_Y = picSynSection.Top + picSynSection.Height + (TickHt / 2)
         Gr.DrawLine(TrPen, Xi_X, Xi_Y, Xi_X + picSynSection.ClientSize.Width, Xi_Y)
 
         ' For example, Tdist 1000 gives a label every 100.0 units and a spacing of one tenth of
         ' the client width.
-        Xinterv = Sec.Tdist / TickHt
-        Dim Tracewidth As Single = (picSynSection.ClientSize.Width / TickHt)
+        Xinterv = Sec.Tdist / Nints
+        Dim IntvWidth As Single = (picSynSection.ClientSize.Width / Nints)
 
-        For i = 0 To TickHt
+        For i = 0 To Nints
             xdst = i * Xinterv
             strX = xdst.ToString("#####0.0")
-            Xi = Xi_X + (i * Tracewidth)
-            Gr.DrawLine(TrPen, Xi, Xi_Y, Xi, Xi_Y + FontHeight)
+            Xi = Xi_X + (i * IntvWidth)
+            Gr.DrawLine(TrPen, Xi, Xi_Y, Xi, Xi_Y + TickHt)
             sizeString = Gr.MeasureString(strX, fntDistNumbers)
             offsetX = Xi - (sizeString.Width / 2)
-            offsetY = Xi_Y + (sizeString.Height * 0.35) + FontHeight
+            offsetY = Xi_Y + (sizeString.Height * 0.35) + TickHt
             Gr.DrawString(strX, fntDistNumbers, New SolidBrush(Color.Black), offsetX, offsetY)
         Next
 
@@ -1322,7 +1321,7 @@ End Sub
         Dim fntDistanceTitle As Font
         Dim TrPen As New Pen(Color.Black, 0.01)
         Dim sizeString As SizeF
-        Dim offsetX, offsetY, TraceWidth As Single
+        Dim offsetX, offsetY, IntvWidth As Single
 
         fntDistanceNumbers = New Font("Arial", 8.0!, FontStyle.Regular)   ' Selected to match screen view
         fntDistanceTitle = New Font("Arial", 10, FontStyle.Bold)   ' Selected to match screen view
@@ -1335,12 +1334,12 @@ End Sub
         Xi_Y = PrntStrt_Y + yAxisIN
         e.Graphics.DrawLine(TrPen, Xi_X, Xi_Y, Xi_X + xAxisIN, Xi_Y)
         Xinterv = Sec.Tdist / Nints
-        TraceWidth = (xAxisIN / Nints)
+        IntvWidth = (xAxisIN / Nints)
 
         For i = 0 To Nints
             xdst = i * Xinterv
             strX = xdst.ToString("#####0.0")
-            Xi = Xi_X + (i * TraceWidth)
+            Xi = Xi_X + (i * IntvWidth)
             e.Graphics.DrawLine(TrPen, Xi, Xi_Y, Xi, Xi_Y + TickHt)
             sizeString = e.Graphics.MeasureString(strX, fntDistanceNumbers)
             offsetX = Xi - (sizeString.Width / 2)
