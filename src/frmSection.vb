@@ -1186,29 +1186,28 @@ Public Class frmSection
     ' ==========================================================================
 
     Rec_Len = CInt(Trace.RecLen)
-    ' In this routine Xt holds a y coordinate and Yt an x coordinate.
-    Xt = PrntStrt_Y  ' PrntStrt_Y is the top of the Y axis
+    Yt = PrntStrt_Y  ' PrntStrt_Y is the top of the Y axis
     If Trace.StrtTime Mod 2 Then
-        Xt = PrntStrt_Y + TimeInterv
+        Yt = PrntStrt_Y + TimeInterv
         Rec_Len = Rec_Len - 1
     End If
 
-    Yt = PrntStrt_X + xAxisIN
+    Xt = PrntStrt_X + xAxisIN
     Strt_Y = PrntStrt_Y
-    e.Graphics.DrawLine(TrPen, Yt, Strt_Y, Yt, Strt_Y + yAxisIN)
+    e.Graphics.DrawLine(TrPen, Xt, Strt_Y, Xt, Strt_Y + yAxisIN)
 
     For n = 0 To Rec_Len Step 2
-        Strt_Y = Xt + (n * TimeInterv)
-        e.Graphics.DrawLine(TrPen, Yt, Strt_Y, Yt + TickHt, Strt_Y)
+        Strt_Y = Yt + (n * TimeInterv)
+        e.Graphics.DrawLine(TrPen, Xt, Strt_Y, Xt + TickHt, Strt_Y)
     Next
 
     ' Labels are placed from the unshifted top, up to the end time, as on the left axis.
-    Xt = PrntStrt_Y
+    Yt = PrntStrt_Y
     For n = 0 To Rec_Len + 1
         If (Trace.StrtTime + n) Mod 10 = 0 Then
-            Strt_Y = Xt + (n * TimeInterv)
-            StrtX = Yt + (1.5 * TickHt)
-            e.Graphics.DrawLine(TrPen, Yt, Strt_Y, StrtX, Strt_Y)
+            Strt_Y = Yt + (n * TimeInterv)
+            StrtX = Xt + (1.5 * TickHt)
+            e.Graphics.DrawLine(TrPen, Xt, Strt_Y, StrtX, Strt_Y)
             ' No grid line is drawn at the top edge, since the box border is already there.
             If (n > 0 And n < Rec_Len + 1) Then
                 e.Graphics.DrawLine(New Pen(Color.LightGray, 0.01), PrntStrt_X, Strt_Y, PrntStrt_X + xAxisIN, Strt_Y) ' Draw grid line
@@ -1216,7 +1215,7 @@ Public Class frmSection
             TrTime = CSng(Trace.StrtTime + n)
             strT = TrTime.ToString("####0.0")
             SizeTime = e.Graphics.MeasureString(strT, fntR_Time_Numbers)
-            StrtX = Yt + (2 * TickHt)
+            StrtX = Xt + (2 * TickHt)
             StrtY = Strt_Y - (SizeTime.Height / 2)
             e.Graphics.DrawString(strT, fntR_Time_Numbers, New SolidBrush(Color.Black), StrtX, StrtY)
         End If
@@ -1241,40 +1240,40 @@ Public Class frmSection
     '             Draw vertical time axis on left margin 
     ' =======================================================================
 
-    Xt = PrntStrt_Y
+    Yt = PrntStrt_Y
     Rec_Len = CInt(Trace.RecLen)
 
     If Trace.StrtTime Mod 2 Then
-        Xt = PrntStrt_Y + TimeInterv
+        Yt = PrntStrt_Y + TimeInterv
         Rec_Len = Rec_Len - 1
     End If
 
     ' In 1D the left axis sits at the column's left edge, so the column lies between the axis and
     ' the traces. In 2D it sits at the section's edge.
     If ModelType = "1D" Then
-        Yt = PrntColStrt_X
+        Xt = PrntColStrt_X
     End If
 
     If ModelType = "2D" Then
-        Yt = PrntStrt_X
+        Xt = PrntStrt_X
     End If
 
     For n = 0 To Rec_Len Step 2
-        Strt_Y = Xt + (n * TimeInterv)
-        e.Graphics.DrawLine(TrPen, Yt, Strt_Y, Yt - TickHt, Strt_Y)
+        Strt_Y = Yt + (n * TimeInterv)
+        e.Graphics.DrawLine(TrPen, Xt, Strt_Y, Xt - TickHt, Strt_Y)
     Next
 
-    Xt = PrntStrt_Y
+    Yt = PrntStrt_Y
     For n = 0 To Rec_Len + 1
         If (Trace.StrtTime + n) Mod 10 = 0 Then
-            Strt_Y = Xt + (n * TimeInterv)
-            StrtX = Yt - (1.5 * TickHt)
-            e.Graphics.DrawLine(TrPen, Yt, Strt_Y, StrtX, Strt_Y)
+            Strt_Y = Yt + (n * TimeInterv)
+            StrtX = Xt - (1.5 * TickHt)
+            e.Graphics.DrawLine(TrPen, Xt, Strt_Y, StrtX, Strt_Y)
             TrTime = CSng(Trace.StrtTime + n)
             ' Left-side labels are whole numbers, while the right side shows one decimal.
             strT = TrTime.ToString("####0")
             SizeTime = e.Graphics.MeasureString(strT, fntR_Time_Numbers)
-            StrtX = Yt - (2 * TickHt) - SizeTime.Width
+            StrtX = Xt - (2 * TickHt) - SizeTime.Width
             StrtY = Strt_Y - (SizeTime.Height / 2)
             e.Graphics.DrawString(strT, fntR_Time_Numbers, New SolidBrush(Color.Black), StrtX, StrtY)
         End If
