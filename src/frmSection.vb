@@ -526,14 +526,14 @@ Public Class frmSection
             Next n
 
             ' ********** Draw time axis string ***********
-            Dim width As Single = sizeString.Width
+            Dim NumWidth As Single = sizeString.Width
             ' The title is placed beside the widest time label; the factor 1.75 was
             ' chosen to suit the font size.
             sizeString = Gr.MeasureString(Tstr, fntTimeTitle)
             ' The rotated title's height runs horizontally, and the width of the last label
             ' measured sets its distance from the axis. If no label was drawn in range, that width
             ' is 0.
-            Strt_X = DrawPic.Left + DrawPic.Width + (2 * Leng) + width + (sizeString.Height * 1.75)
+            Strt_X = DrawPic.Left + DrawPic.Width + (2 * Leng) + NumWidth + (sizeString.Height * 1.75)
             ' After a 90-degree rotation the text runs downward, so half its width above centre
             ' puts it midway down the box.
             Yt = DrawPic.Top + ((DrawPic.Height - sizeString.Width) / 2)
@@ -572,11 +572,11 @@ Public Class frmSection
             Next n
 
             ' ********** Draw time axis string ***********
-            Dim width As Single = sizeString.Width
+            Dim NumWidth As Single = sizeString.Width
             ' The title is placed beside the widest time label; the factor 1.5 was
             ' chosen to suit the font size.
             sizeString = Gr.MeasureString(Tstr, fntTimeTitle)
-            Strt_X = DrawPic.Left - Leng - width - (sizeString.Height * 1.5)  'just the negation of the above line when facing other direction
+            Strt_X = DrawPic.Left - Leng - NumWidth - (sizeString.Height * 1.5)  'just the negation of the above line when facing other direction
             ' At 270 degrees the text runs upward from its origin, so the origin sits half the
             ' text width below the centre.
             Yt = DrawPic.Top + ((DrawPic.Height + sizeString.Width) / 2)
