@@ -740,7 +740,7 @@ Public Class frmSection
         ' ********************************************************************
 
         Dim i, j, N_end, N_start, k As Integer
-        Dim n3 As Single
+        Dim OneWayTime As Single
         Dim GeoSecDepth(,) As Single
         Dim L_Thickness As Single
         Dim XDist, DistanceInterval As Single
@@ -751,7 +751,7 @@ Public Class frmSection
         Dim NumTraces As Integer
         Dim RCCol() As Single
         Dim TWTCol() As Single
-        Dim xlocla, xloclb, timea, timeb, len, slop, dep As Single
+        Dim xlocla, xloclb, depa, depb, len, slop, dep As Single
         Dim NumTracePts As Integer
 
         NumTraces = nTraces
@@ -783,10 +783,10 @@ Public Class frmSection
                 ElseIf Sec.Dep(j, k) <> Sec.Dep(j, k + 1) Then   ' If the depths are different
                     xlocla = Sec.Dist(k)
                     xloclb = Sec.Dist(k + 1)
-                    timea = Sec.Dep(j, k)
-                    timeb = Sec.Dep(j, k + 1)
+                    depa = Sec.Dep(j, k)
+                    depb = Sec.Dep(j, k + 1)
                     len = xloclb - xlocla
-                    dep = timeb - timea
+                    dep = depb - depa
                     slop = dep / len
                     ' L_Thickness is the slope times (xa - X), so subtracting it gives Dep(k) +
                     ' slope*(X - xa), a straight line between the two stations. For example,
@@ -806,7 +806,7 @@ Public Class frmSection
         For i = 1 To NumTraces
 
             ReDim TWT(Sec.Layers)
-            n3 = 0
+            OneWayTime = 0
 
             L_Thickness = GeoSecDepth(1, i)
             ' The thickness over velocity is in seconds and the factor 1000 turns it into ms. For
@@ -814,13 +814,13 @@ Public Class frmSection
             TWT(1) = ((L_Thickness / Sec.Vel(1)) * 1000.0!)
             ' TWT(j) first holds the interval one-way time. It is then replaced by twice the
             ' running sum, so it ends up as the cumulative two-way time to interface j.
-            n3 = n3 + TWT(1)  ' Accumulate one-way time for each depth
-            TWT(1) = n3 * 2.0!  ' Two way time
+            OneWayTime = OneWayTime + TWT(1)  ' Accumulate one-way time for each depth
+            TWT(1) = OneWayTime * 2.0!  ' Two way time
             For j = 2 To Sec.Layers - 1
                 L_Thickness = GeoSecDepth(j, i) - GeoSecDepth(j - 1, i)
                 TWT(j) = ((L_Thickness / Sec.Vel(j)) * 1000.0!)
-                n3 = n3 + TWT(j)
-                TWT(j) = n3 * 2.0!
+                OneWayTime = OneWayTime + TWT(j)
+                TWT(j) = OneWayTime * 2.0!
             Next
 
 
