@@ -1396,7 +1396,7 @@ End Sub
 
         Dim n3, j, N_start, N_end, k As Integer
         Dim L_thickness As Single
-        Dim RadDist, TimeInterv, TraceWidth, TraceInterval, Pen_X, Pen_Y, Pen_X1, Pen_Y1, Pen_X2, Pen_Y2 As Single
+        Dim RadDist, TimeInterv, FullScaleDefl, TraceInterval, Pen_X, Pen_Y, Pen_X1, Pen_Y1, Pen_X2, Pen_Y2 As Single
         Dim TrPen As New Pen(Color.Black, 0.01)
         Dim i, ndx As Integer
         Dim SynTrace() As Single
@@ -1406,7 +1406,7 @@ End Sub
         ' ==========================================================================
 
         TraceInterval = xAxisIN / nTraces
-        TraceWidth = TraceInterval / 2
+        FullScaleDefl = TraceInterval / 2
 
         ' ==========================================================================
         '             Compute the vertical scaling factors for the plot 
@@ -1427,13 +1427,13 @@ End Sub
 
         For j = 1 To nTraces
 
-            Pen_X1 = Pen_X + (TraceWidth * (SynTraces(N_start, j) / MaxAmp))
+            Pen_X1 = Pen_X + (FullScaleDefl * (SynTraces(N_start, j) / MaxAmp))
             Pen_Y1 = Pen_Y
             ndx = 0
 
             For i = N_start + 1 To N_end
                 ndx = ndx + 1
-                Pen_X2 = Pen_X + (TraceWidth * (SynTraces(i, j) / MaxAmp))
+                Pen_X2 = Pen_X + (FullScaleDefl * (SynTraces(i, j) / MaxAmp))
                 Pen_Y2 = Pen_Y + (ndx * TimeInterv)
                 e.Graphics.DrawLine(TrPen, Pen_X1, Pen_Y1, Pen_X2, Pen_Y2)
 
