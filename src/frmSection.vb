@@ -75,7 +75,7 @@ Public Class frmSection
     Private Sub frmSection_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         ' Static keeps the paint count across calls. Trace numbers are only redrawn from the
         ' second paint on, when nTraces may have been set.
-        Static i As Integer
+        Static PaintCount As Integer
         Dim Msg As String
 
         ' Re-plot the axes and labels when the form gets repainted, for example when the form
@@ -83,7 +83,7 @@ Public Class frmSection
         ' are redrawn as well.  Drawing errors are caught with a Try-Catch block.
 
         Try
-            If i Then
+            If PaintCount Then
                 DrawTraceNumbers()  ' This line needs to updated everytime drawing operations are done in form
             End If
 
@@ -97,7 +97,7 @@ Public Class frmSection
                 DrawDistanceAxis()
             End If
 
-            i = i + 1
+            PaintCount = PaintCount + 1
 
         Catch ex As Exception    ' If this error gets thrown
             Msg = "Plot operation failed!  Form incomplete." & ControlChars.CrLf & ex.Message
