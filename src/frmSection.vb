@@ -1524,7 +1524,7 @@ End Sub
         '                        Print Synthetic Section
         ' ********************************************************************
 
-        Dim SizeLithoTitle As SizeF
+        Dim SizeTitle As SizeF
         Dim x, y, PgLeft, PgRight, PgTop, PgBottom, PgWidth, PgHeight As Single
         Dim SynSectionTitle As String
         Dim TrPen As New Pen(Color.Black, 0.01)
@@ -1598,8 +1598,8 @@ End Sub
             '                   Draw synthetic section title 
             ' ===================================================================================
 
-            SizeLithoTitle = e.Graphics.MeasureString(SynSectionTitle, TitleFont)
-            x = PgLeft + ((PgWidth - SizeLithoTitle.Width) / 2)
+            SizeTitle = e.Graphics.MeasureString(SynSectionTitle, TitleFont)
+            x = PgLeft + ((PgWidth - SizeTitle.Width) / 2)
             y = PrntStrt_Y - 1.0!
             e.Graphics.DrawString(SynSectionTitle, TitleFont, System.Drawing.Brushes.Black, x, y)
 
