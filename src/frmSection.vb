@@ -607,7 +607,6 @@ Public Class frmSection
         Dim YAxisLen, Yend, Ystart, Dy As Single
         Dim Xstart, Xend, Dx As Single
         Dim R As System.Drawing.Rectangle
-        Dim Hp As Integer
         Dim SizeLith As SizeF, L_x, L_y As Single
 
         Dim fntColLabelFont As New Font("Microsoft Sans Serif", 8.0!, FontStyle.Bold)
@@ -653,11 +652,9 @@ Public Class frmSection
 
                     ' To give rock appearance, alternate fill color
                     If i Mod 2 = 0 Then  ' Modulus Operator returns 0 for even layers
-                        ' Hp is an unset Integer and so 0, which puts every layer at the column's
-                        ' left edge.
-                        Gr.FillRectangle(New System.Drawing.SolidBrush(Color.LightCyan), Hp, Ystart, Xend, Dy)
+                        Gr.FillRectangle(New System.Drawing.SolidBrush(Color.LightCyan), Xstart, Ystart, Xend, Dy)
                     Else
-                        Gr.FillRectangle(New System.Drawing.SolidBrush(Color.LightGreen), Hp, Ystart, Xend, Dy)
+                        Gr.FillRectangle(New System.Drawing.SolidBrush(Color.LightGreen), Xstart, Ystart, Xend, Dy)
                     End If
 
                     ' ---------- Label Layer Lithology on Column --------------
@@ -685,9 +682,9 @@ Public Class frmSection
 
                     ' To give rock appearance, alternate fill color
                     If i Mod 2 = 0 Then  ' Modulus Operator returns 0 for even layers
-                        Gr.FillRectangle(New System.Drawing.SolidBrush(Color.LightCyan), Hp, Ystart, Xend, Dy)
+                        Gr.FillRectangle(New System.Drawing.SolidBrush(Color.LightCyan), Xstart, Ystart, Xend, Dy)
                     Else
-                        Gr.FillRectangle(New System.Drawing.SolidBrush(Color.LightGreen), Hp, Ystart, Xend, Dy)
+                        Gr.FillRectangle(New System.Drawing.SolidBrush(Color.LightGreen), Xstart, Ystart, Xend, Dy)
                     End If
 
                     ' ------ Label Layer on Column ----- 
@@ -713,7 +710,7 @@ Public Class frmSection
             R = picGeoSec.ClientRectangle
             Yend = R.Height
             Dy = Yend - Ystart
-            Gr.FillRectangle(New System.Drawing.SolidBrush(Color.Brown), Hp, Ystart, Xend, Dy)
+            Gr.FillRectangle(New System.Drawing.SolidBrush(Color.Brown), Xstart, Ystart, Xend, Dy)
 
 
             ' ------ Label Layer on Column ----- 
