@@ -606,7 +606,6 @@ Public Class frmSection
         Dim FrmY, FrmX As Single
         Dim YAxisLen, Yend, Ystart, Dy As Single
         Dim Xstart, Xend, Dx As Single
-        Dim R As System.Drawing.Rectangle
         Dim SizeLith As SizeF, L_x, L_y As Single
 
         Dim fntColLabelFont As New Font("Microsoft Sans Serif", 8.0!, FontStyle.Bold)
@@ -643,8 +642,7 @@ Public Class frmSection
 
                     ' If the layer bottom is below the column, it is drawn to the bottom edge of the column.
                     If Yend > picGeoSec.ClientRectangle.Height Then
-                        R = picGeoSec.ClientRectangle
-                        Yend = R.Height
+                        Yend = picGeoSec.ClientRectangle.Height
                     End If
                     Dy = Yend - Ystart
 
@@ -673,8 +671,7 @@ Public Class frmSection
 
                     ' If the layer bottom is below the column, it is drawn to the bottom edge of the column.
                     If Yend > picGeoSec.ClientRectangle.Height Then
-                        R = picGeoSec.ClientRectangle
-                        Yend = R.Height
+                        Yend = picGeoSec.ClientRectangle.Height
                     End If
 
                     ' Compute height of rectangle and draw it.
@@ -707,8 +704,7 @@ Public Class frmSection
         ' If all layers were drawn, draw the half-space below the last layer to the bottom of the picture box
         If findex = Nfaces Then
             Ystart = YAxisLen * (Layer(Nfaces).RT2way - Trace.StrtTime) / Trace.RecLen
-            R = picGeoSec.ClientRectangle
-            Yend = R.Height
+            Yend = picGeoSec.ClientRectangle.Height
             Dy = Yend - Ystart
             Gr.FillRectangle(New System.Drawing.SolidBrush(Color.Brown), Xstart, Ystart, Xend, Dy)
 
