@@ -1205,7 +1205,7 @@ Public Class frmSection
             If (n > 0 And n < Rec_Len + 1) Then
                 e.Graphics.DrawLine(New Pen(Color.LightGray, 0.01), PrntStrt_X, Strt_Y, PrntStrt_X + xAxisIN, Strt_Y) ' Draw grid line
             End If
-            TrTime = CSng(Trace.StrtTime + n)
+            TrTime = Trace.StrtTime + n
             strT = TrTime.ToString("####0.0")
             SizeTime = e.Graphics.MeasureString(strT, fntR_Time_Numbers)
             StrtX = Xt + (2 * TickHt)
@@ -1262,7 +1262,7 @@ Public Class frmSection
             Strt_Y = Yt + (n * TimeInterv)
             StrtX = Xt - (1.5 * TickHt)
             e.Graphics.DrawLine(TrPen, Xt, Strt_Y, StrtX, Strt_Y)
-            TrTime = CSng(Trace.StrtTime + n)
+            TrTime = Trace.StrtTime + n
             ' Left-side labels are whole numbers, while the right side shows one decimal.
             strT = TrTime.ToString("####0")
             SizeTime = e.Graphics.MeasureString(strT, fntR_Time_Numbers)
