@@ -1819,8 +1819,7 @@ End Sub
         ' ----------------------------------------------------------------
         If PltWindow.Image IsNot Nothing Then PltWindow.Image.Dispose()  ' Release the bitmap it replaces
         PltWindow.Image = TmpPic
-        Dim gr As Graphics = Graphics.FromImage(TmpPic)
-        Return gr
+        Return Graphics.FromImage(TmpPic)
     End Function
 
 
