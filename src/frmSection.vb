@@ -130,9 +130,9 @@ Public Class frmSection
             End If
 
             ' Draw traces wiggle or variable area traces
-            If chkWiggle.CheckState = 1 Then
+            If chkWiggle.CheckState = CheckState.Checked Then
                 WiggleTrace = False
-            ElseIf chkWiggle.CheckState = 0 Then
+            ElseIf chkWiggle.CheckState = CheckState.Unchecked Then
                 WiggleTrace = True
             Else
                 Exit Sub
