@@ -252,7 +252,7 @@ Public Class frmSection
         Dim trNumberStr As String
         Dim Gr As Graphics
         Dim Strt_X, Num_X, Num_Y As Single
-        Dim TickHt As Integer = 6
+        Dim TickHt As Integer = TicLen
 
         Dim TraceInterval As Single   'Distance between traces
 
@@ -438,7 +438,7 @@ Public Class frmSection
         Dim Gr As System.Drawing.Graphics
         Dim Xt, Yt, Strt_X, Tick_Y, TickOffset As Single
         Dim Rec_Len As Integer
-        Dim Leng As Short = 6
+        Dim Leng As Short = TicLen
         Dim TimeTicks As Integer
         Dim sizeString As SizeF
         Dim offsetX, offsetY As Single
@@ -1095,7 +1095,7 @@ Public Class frmSection
         ' Ten distance intervals give 11 labelled ticks.
         Dim Nints As Integer = 10
         Dim TrPen As New Pen(Color.Black, 1.0!)
-        Dim TickHt As Short = 6
+        Dim TickHt As Short = TicLen
         Dim sizeString As SizeF
         Dim offsetX, offsetY As Single
         Dim fntDistNumbers As New Font("Microsoft Sans Serif", 8.0!, FontStyle.Bold)
