@@ -322,9 +322,9 @@ Public Class frmSection
         Dim TraceInterval As Single
         Dim TrPen As New Pen(Color.Black, 1.0!)
         Dim AreaPen As New Pen(Color.Black, 2.0!)
-        Dim i, j, N_end, N_start, k, n1, NumPts As Integer
+        Dim i, j, N_end, N_start, NumPts As Integer
         Dim s_X, s_Y, g_X, g_Y, Pt_X, Pt_Y As Single
-        Dim TimeInterv, TraceWidth As Single
+        Dim TimeInterv As Single
         Dim LineNum As Integer
         Dim Gr As System.Drawing.Graphics
         Dim TraceNo As Integer
@@ -599,11 +599,8 @@ Public Class frmSection
         ' ********************************************************************
 
         Dim findex As Integer
-        Dim Width As Single
         Dim i, NumLayers As Integer
-        Dim strDepth As String
         Dim Gr As System.Drawing.Graphics
-        Dim FrmY, FrmX As Single
         Dim YAxisLen, Yend, Ystart, Dy As Single
         Dim Xstart, Xend, Dx As Single
         Dim SizeLith As SizeF, L_x, L_y As Single
@@ -732,7 +729,7 @@ Public Class frmSection
         '        Plot 2D Synthetic Seismic Section - all traces
         ' ********************************************************************
 
-        Dim i, j, N_end, N_start, k As Integer
+        Dim i, j, k As Integer
         Dim OneWayTime As Single
         Dim GeoSecDepth(,) As Single
         Dim L_Thickness As Single
@@ -740,10 +737,7 @@ Public Class frmSection
         Dim TWT() As Single
         Dim RC() As Single
         Dim SynTraceOut(), SynTrace() As Single   ' Holds output of PGC_Function and AGC_Function - SynTrace holds individual single trace
-        Dim SynTraceIn() As Single   '  Holds single FG trace
         Dim NumTraces As Integer
-        Dim RCCol() As Single
-        Dim TWTCol() As Single
         Dim xlocla, xloclb, depa, depb, len, slop, dep As Single
         Dim NumTracePts As Integer
 
@@ -909,7 +903,7 @@ Public Class frmSection
         '  to plot the synthetic seismic section using fixed or constant gain.
         ' ************************************************************************************
 
-        Dim NN(), TPS As Integer
+        Dim NN() As Integer
         Dim i, j, k As Integer
 
         ReDim NN(N1 + 1)
@@ -952,12 +946,11 @@ Public Class frmSection
         Dim nTr, j, i As Integer
         Dim FullScaleDefl, YAxisLen, Base_X, Strt_Y As Single
         Dim FullScaleAmp As Single
-        Dim ni, nf As Integer
+        Dim ni As Integer
         Dim TimeInterv, TraceWidth As Single
         Dim N_start, N_end As Integer
         Dim g_X, g_Y, s_X, s_Y As Single
         Dim LineNumber As Integer
-        Dim Ndist, Lay As Integer
         Dim Gr As System.Drawing.Graphics
         Dim TrPen As New System.Drawing.Pen(Color.Black, 1.0!)
         Dim AreaPen As New System.Drawing.Pen(Color.Black, 2.0!)
@@ -1162,7 +1155,7 @@ Public Class frmSection
     Dim CharHt As Single
     Dim NumWidth As Single
     Dim SizeTime As SizeF
-    Dim StrtX, StrtY, Strt_Y, Lngth As Single
+    Dim StrtX, StrtY, Strt_Y As Single
     Dim TrTime As Single
     Dim fntTime As New Font("Arial", 10.0!, FontStyle.Bold)
     Dim fntR_Time_Numbers As New Font("Arial", 8.0!, FontStyle.Regular)
@@ -1354,7 +1347,7 @@ End Sub
 
         Dim Pen_X, Pen_Y As Single
         Dim Pen_X1, Pen_Y1 As Single
-        Dim i, n3, j As Integer
+        Dim i, j As Integer
         Dim TrPen As New Pen(Color.Brown, 0.01)
 
         ' ===================================================================================
@@ -1387,12 +1380,10 @@ End Sub
         '                 Print 2D Synthetic Section
         ' ********************************************************************
 
-        Dim n3, j, N_start, N_end, k As Integer
-        Dim L_thickness As Single
-        Dim RadDist, TimeInterv, FullScaleDefl, TraceInterval, Pen_X, Pen_Y, Pen_X1, Pen_Y1, Pen_X2, Pen_Y2 As Single
+        Dim j, N_start, N_end As Integer
+        Dim TimeInterv, FullScaleDefl, TraceInterval, Pen_X, Pen_Y, Pen_X1, Pen_Y1, Pen_X2, Pen_Y2 As Single
         Dim TrPen As New Pen(Color.Black, 0.01)
         Dim i, ndx As Integer
-        Dim SynTrace() As Single
 
         ' ==========================================================================
         '             Compute the horizontal scaling factors for the plot 
@@ -1634,13 +1625,12 @@ End Sub
         ' TraceInterval is horizontal distance between traces placing next trace at a tickmark.
         ' Half of this is added in determing g_X.
 
-        Dim YAxisLen As Single
         Dim TraceInterval As Single
         Dim TrPen As New Pen(Color.Black, 0.01)
-        Dim N_start, N_end, NumPts, i, j, LineNumber As Integer
+        Dim N_start, N_end, NumPts, j, LineNumber As Integer
         Dim s_X, s_Y, g_X, g_Y, Pt_X, Pt_Y As Single
         Dim TimeInterv, FullScaleDefl As Single
-        Dim StrtTrace, PrincipalTrace, TraceNo As Integer
+        Dim TraceNo As Integer
 
 
         ' ==========================================================================
