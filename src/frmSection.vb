@@ -1,6 +1,5 @@
 Public Class frmSection
     Dim SynTraces(,) As Single
-    Dim NN As Integer
     Dim nTraces As Integer
     Dim WiggleTrace As Boolean
     Dim GeoSec As Boolean
@@ -19,12 +18,9 @@ Public Class frmSection
     Dim yAxisIN As Single
     Dim Strt_T As Single
     Dim End_T As Single
-    Dim TimeTicks As Integer
     Dim ColWid As Single
     Dim PrntColStrt_X As Single
     Dim TitleFont As New Font("Arial", 14.0!, FontStyle.Bold)
-    Dim axislblFont As New Font("Arial", 12.0!, FontStyle.Bold)
-    Dim axisnumFont As New Font("Arial", 10.0!, FontStyle.Bold)
     Private Sub frmSection_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' ********************************************************************
