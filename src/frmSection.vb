@@ -432,7 +432,7 @@ Public Class frmSection
         Dim ScaleFctr As Single
         Dim strT As String
         Dim Gr As System.Drawing.Graphics
-        Dim Xt, Yt, Strt_X, Tick_Y, TickOffset As Single
+        Dim Xt, Yt, Strt_X, Tick_Y As Single
         Dim Rec_Len As Integer
         Dim Leng As Short = TicLen
         Dim TimeTicks As Integer
@@ -511,7 +511,6 @@ Public Class frmSection
             For n = 0 To Rec_Len + 1
                 If (Trace.StrtTime + n) Mod 10 = 0 Then
                     Tick_Y = Yt + (n * ScaleFctr)
-                    TickOffset = (n * ScaleFctr)
                     Gr.DrawLine(TrPen, Strt_X, Tick_Y, Strt_X + Leng, Tick_Y)
                     strT = (Trace.StrtTime + n).ToString("####0.0")
                     sizeString = Gr.MeasureString(strT, fntTimeNumbers)
@@ -595,10 +594,10 @@ Public Class frmSection
         ' ********************************************************************
 
         Dim findex As Integer
-        Dim i, NumLayers As Integer
+        Dim i As Integer
         Dim Gr As System.Drawing.Graphics
         Dim YAxisLen, Yend, Ystart, Dy As Single
-        Dim Xstart, Xend, Dx As Single
+        Dim Xstart, Xend As Single
         Dim SizeLith As SizeF, L_x, L_y As Single
 
         Dim fntColLabelFont As New Font("Microsoft Sans Serif", 8.0!, FontStyle.Bold)
@@ -618,10 +617,7 @@ Public Class frmSection
         '                 Draw the layers of the column
         ' ==============================================================================
 
-        NumLayers = Nfaces
         findex = 0
-
-        Dx = picGeoSec.ClientRectangle.Width
 
         For i = 1 To Nfaces
             ' Layers ending above the start time are not drawn, but findex still counts them.
@@ -735,10 +731,8 @@ Public Class frmSection
         Dim SynTraceOut(), SynTrace() As Single   ' Holds output of PGC_Function and AGC_Function - SynTrace holds individual single trace
         Dim NumTraces As Integer
         Dim xlocla, xloclb, depa, depb, len, slop, dep As Single
-        Dim NumTracePts As Integer
 
         NumTraces = nTraces
-        NumTracePts = Trace.NumPts
 
         ' -------- Compute horizontal distances between traces ------------
 
@@ -1148,7 +1142,6 @@ Public Class frmSection
     Dim Rec_Len As Integer
     Dim Xt, Yt As Single
     Dim strT As String
-    Dim CharHt As Single
     Dim NumWidth As Single
     Dim SizeTime As SizeF
     Dim StrtX, StrtY, Strt_Y As Single
@@ -1209,7 +1202,6 @@ Public Class frmSection
 
     strT = "Time (ms)"
     NumWidth = SizeTime.Width  ' width of the time labels
-    CharHt = SizeTime.Height   ' character height of the time labels
     SizeTime = e.Graphics.MeasureString(strT, fntTime)
     StrtX = PrntStrt_X + xAxisIN + TickHt + NumWidth + (SizeTime.Height * 1.5)
     StrtY = PrntStrt_Y + ((yAxisIN - SizeTime.Width) / 2)
@@ -1267,7 +1259,6 @@ Public Class frmSection
 
 
     NumWidth = SizeTime.Width
-    CharHt = SizeTime.Height
     strT = "Time (ms)"
     SizeTime = e.Graphics.MeasureString(strT, fntTime)
     If ModelType = "1D" Then
@@ -1823,7 +1814,7 @@ End Sub
         '  ********************************************************************
 
         Dim Rec_Len, j As Integer
-        Dim TimeInterv, s_X, s_Y As Single
+        Dim TimeInterv, s_Y As Single
 
         ' Trace.StrtTime, EndTime and RecLen are truncated to whole ms here as a side effect, so
         ' anything drawn or printed afterwards uses the truncated times.
@@ -1836,7 +1827,6 @@ End Sub
 
         For j = 1 To Rec_Len
             If (Trace.StrtTime + j) Mod 10 = 0 Then
-                s_X = (j * TimeInterv)
                 s_Y = (j * TimeInterv)
                 Plt.DrawLine(New Pen(Color.LightGray, 1.0!), 0.0!, s_Y, picSynSection.ClientSize.Width, s_Y)
             End If
