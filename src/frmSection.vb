@@ -584,7 +584,7 @@ Public Class frmSection
 
     End Sub
     ''' <summary>
-    ''' Layer(i).RT2way is the two-way time to the bottom of layer i. Layer(Nfaces + 1) holds the
+    ''' Layer(i).RT2way is the two-way time to the bottom of layer i. Layer(nFaces + 1) holds the
     ''' half-space below the last interface, so Layer must reach that index.
     ''' </summary>
     Private Sub DrawGeoColumn()
@@ -619,7 +619,7 @@ Public Class frmSection
 
         findex = 0
 
-        For i = 1 To Nfaces
+        For i = 1 To nFaces
             ' Layers ending above the start time are not drawn, but findex still counts them.
             If Layer(i).RT2way >= Trace.StrtTime Then
                 If i = 1 Then
@@ -691,18 +691,18 @@ Public Class frmSection
         Next
 
         ' If all layers were drawn, draw the half-space below the last layer to the bottom of the picture box
-        If findex = Nfaces Then
-            Ystart = YAxisLen * (Layer(Nfaces).RT2way - Trace.StrtTime) / Trace.RecLen
+        If findex = nFaces Then
+            Ystart = YAxisLen * (Layer(nFaces).RT2way - Trace.StrtTime) / Trace.RecLen
             Yend = picGeoSec.ClientRectangle.Height
             Dy = Yend - Ystart
             Gr.FillRectangle(New System.Drawing.SolidBrush(Color.Brown), Xstart, Ystart, Xend, Dy)
 
 
             ' ------ Label Layer on Column ----- 
-            SizeLith = Gr.MeasureString(Layer(Nfaces + 1).Lith, fntColLabelFont)
+            SizeLith = Gr.MeasureString(Layer(nFaces + 1).Lith, fntColLabelFont)
             L_x = ((Xend - SizeLith.Width) / 2)
             L_y = ((Ystart + Yend) / 2) - (SizeLith.Height / 2)
-            Gr.DrawString(Layer(Nfaces + 1).Lith, fntColLabelFont, New SolidBrush(Color.White), L_x, L_y)
+            Gr.DrawString(Layer(nFaces + 1).Lith, fntColLabelFont, New SolidBrush(Color.White), L_x, L_y)
 
 
         End If
